@@ -1,0 +1,78 @@
+Public Class clsReadTrace
+
+    Public Shared Sub read(filename As String)
+        ' Ring buffer of the last 512 lines; each line goes to slot idx Mod 512, so element 512 is
+        ' never used.
+        Dim linebuf(512) As String
+        Dim line, command As String
+        Dim level, px As Integer, val1, val2 As Single
+        Dim badlines As Integer = 0
+        Dim good As Boolean
+        Dim t As Single
+        Dim roundnr As Integer = 0
+        Dim idx As Integer = 0
+
+        Console.WriteLine("femke is lief")
+        Dim handle = FreeFile()
+        FileOpen(handle, "traceselect.txt", OpenMode.Output)
+        Try
+            Dim reader As IO.StreamReader = New IO.StreamReader(filename, True)
+            While Not reader.EndOfStream
+                line = reader.ReadLine()
+                Dim idc = idx Mod 512
+                linebuf(idc) = line
+
+                command = vpiece(line, 1, 0)
+                If command = ">new" Then
+                    roundnr += 1
+                End If
+
+                If command = "<PV" Then
+                    level = Val(vpiece(line, 2, 0))
+                    val1 = Val(vpiece(line, 3, 0))
+
+                    ' A deeper PV scoring above t - 0.5 cancels the pending report.
+                    If level > 1 And val1 > t - 0.5 Then good = False
+                    ' An armed drop is written only when the next level-1 PV follows a line below
+                    ' level 20.
+                    If level = 1 And px < 20 Then
+                        If good Then
+                            Dim from As Integer
+                            PrintLine(handle, "")
+                            PrintLine(handle, "")
+                            PrintLine(handle, "round " & roundnr - 1)
+                            Console.WriteLine(px & " " & val2 & " " & line)
+                            ' Dumps the buffer oldest first; from - 512 is each line's absolute
+                            ' index, and slots not yet filled print empty.
+                            For from = (idx + 1) To (idx + 512)
+                                Dim idq = from Mod 512
+                                PrintLine(handle, from - 512 & " " & linebuf(idq))
+                            Next
+                            badlines += 1
+                        End If
+                        good = False
+                        t = val2
+                        ' Arms a report when the previous score was near zero and this level-1
+                        ' score falls more than 0.5 below it, e.g. 0.1 then -0.7.
+                        If val2 > -0.2 And val2 < 0.2 And level = 1 And val1 < val2 - 0.5 Then
+                            good = True
+                        End If
+                    End If
+
+                    px = level
+                    val2 = val1
+                End If
+                idx += 1
+            End While
+            FileClose(handle)
+            reader.Close()
+        Catch e As Exception
+            MsgBox(e.Message)
+            Return
+        End Try
+
+        MsgBox(badlines)
+
+    End Sub
+
+End Class

@@ -1,0 +1,25 @@
+Public Class frmDamExchangeAskIP
+    Private WithEvents formbase As New clsFormBase(Me, False)
+
+    Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
+        ' Saved before connecting, so the dialog reopens with what was last entered whether or not
+        ' the connection succeeds.
+        SaveSetting(My.Application.Info.Title, "damexchange", "host", txtHost.Text)
+        SaveSetting(My.Application.Info.Title, "damexchange", "port", txtPort.Text)
+        Me.Hide()
+        frmDamExchange.init(frmDamExchange.enMode.connectToHost, txtHost.Text, CInt(txtPort.Text))
+        frmDamExchange.Show(frmMain)
+        frmDamExchange.Focus()
+    End Sub
+
+    Public Sub New()
+
+        ' This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        ' These defaults apply only until Continue has saved values.
+        txtHost.Text = GetSetting(My.Application.Info.Title, "damexchange", "host", "127.0.0.1")
+        txtPort.Text = GetSetting(My.Application.Info.Title, "damexchange", "port", "27531")
+
+    End Sub
+End Class

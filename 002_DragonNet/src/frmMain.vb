@@ -1,0 +1,228 @@
+Imports System.Runtime.InteropServices
+Imports cSharpBoard
+Imports Microsoft.Win32
+
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Public Class frmMain
+    Inherits System.Windows.Forms.Form
+
+#Region "Form Elements"
+
+#Region "Form Data"
+    ''' <summary>
+    ''' Assigning a new instance to a WithEvents field unhooks every Handles method from the old
+    ''' object and hooks them to the new one. Setting it to Nothing leaves those handlers silent.
+    ''' The same applies to every WithEvents field below.
+    ''' </summary>
+    Friend WithEvents formBase As clsFormBase
+    ''' <summary>
+    ''' Declared with no type, so this field is Object and every member access on it is late-bound.
+    ''' That only compiles with Option Strict Off, and misuse shows up at run time rather than at
+    ''' build time.
+    ''' </summary>
+    Private w
+
+    Friend WithEvents opt As DragonNet.ctlOptions
+
+    ''' <summary>
+    ''' At class level Dim makes this Private. It is still visible in every partial file of frmMain.
+    ''' </summary>
+    Dim userDefinedTimeControl As String
+    ''' <summary>
+    ''' Starts as Nothing. It must be created before Start or Elapsed is used, or a
+    ''' NullReferenceException follows.
+    ''' </summary>
+    Private animationSW As System.Diagnostics.Stopwatch
+    Private animationDirection As Integer
+    ''' <summary>
+    ''' A Boolean field starts False until code sets it.
+    ''' </summary>
+    Private loaded As Boolean
+    ''' <summary>
+    ''' This is Friend, not Private like its neighbours, so any code in this assembly can set it,
+    ''' not only this form.
+    ''' </summary>
+    Friend noInterface As Boolean
+    Private floatingAnalyses As Boolean
+    ''' <summary>
+    ''' Starts as Nothing until a form is assigned, so code reading it must check first.
+    ''' </summary>
+    Private floatingAnalysesForm As System.Windows.Forms.Form
+    Private panelLocationAnalyses As windowLocation
+    ''' <summary>
+    ''' Components the designer adds to this container are disposed when the container is disposed.
+    ''' </summary>
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents game As DragonNet.ctlGame
+    Friend WithEvents splitDebug As System.Windows.Forms.SplitContainer
+    Friend WithEvents splitBoard As System.Windows.Forms.SplitContainer
+    Friend WithEvents Toolbar1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents mnuNewGame As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuImport As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSep8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuSaveGame As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSaveBoard As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSaveImage As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSaveApplet As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSep9 As System.Windows.Forms.ToolStripSeparator
+    ''' <summary>
+    ''' Its underscore name differs from mnuRecent1 to mnuRecent4, so these five fields cannot all
+    ''' be reached through one name pattern.
+    ''' </summary>
+    Friend WithEvents mnuRecent_0 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSep43 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSetup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuStartPosition As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuClear As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSetTime As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPasteGame As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSep61 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuWhite As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBlack As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSep As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuDelVariant As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPromote As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuComment As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEdit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGameMode0 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGameMode1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGameMode2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGameMode3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSep14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuMoveNow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSelectMove As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSep6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuBackAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBack As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuForward As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLastMove As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGameMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLev1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLev2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLev3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLev4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLev5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLev6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents engineInterface As ctlInterface
+    Friend WithEvents ctlPosition As ctlPosition1
+    Friend WithEvents toolNewGame As System.Windows.Forms.ToolStripButton
+    Friend WithEvents toolOpen As System.Windows.Forms.ToolStripButton
+    Friend WithEvents toolSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents toolStop As System.Windows.Forms.ToolStripButton
+    Friend WithEvents toolBackAll As System.Windows.Forms.ToolStripButton
+    Friend WithEvents toolBack As System.Windows.Forms.ToolStripButton
+    Friend WithEvents toolForward As System.Windows.Forms.ToolStripButton
+    Friend WithEvents toolLastMove As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents toolEdit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents toolClear As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents toolOrder As System.Windows.Forms.ToolStripButton
+    ''' <summary>
+    ''' One of two SaveFileDialog fields, along with dialogSave. Each instance keeps its own
+    ''' FileName, Filter and InitialDirectory between shows, so one dialog's settings never carry
+    ''' over to the other.
+    ''' </summary>
+    Friend WithEvents saveDialog As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents toolProfile As System.Windows.Forms.ToolStripComboBox
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents toolEditProfile As System.Windows.Forms.ToolStripButton
+    Friend WithEvents statusBar As System.Windows.Forms.StatusStrip
+    Friend WithEvents _status_Panel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents _status_Panel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents _status_Panel3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents _status_Panel4 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents _status_Panel5 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents showPV As ctlShowPv
+    Friend WithEvents mnuDebug As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRebootEngine As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLoadAllDatabases As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPing As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPatternEdit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuAutoDamserver As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReadDamServer As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMouseSteering As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dialogOpen As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents dialogSave As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents mnuRecent1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRecent2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRecent3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRecent4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CtlGraph1 As ctlGraph
+#End Region
+
+    ''' <summary>
+    ''' These fields sit outside the inner Form Data region but are still form elements. They belong
+    ''' to the same designer-managed set as the ones above.
+    ''' </summary>
+    Friend WithEvents AnalyseToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents mnuShowAnalyse As ToolStripMenuItem
+    Friend WithEvents mnuAnalyse As ToolStripMenuItem
+    Friend WithEvents mnuRandomPlayout As ToolStripMenuItem
+    Friend WithEvents mnuInfiniteAnalyse As ToolStripMenuItem
+    Friend WithEvents mnuAnalyseGame As ToolStripMenuItem
+    Friend WithEvents CtlPlayerInfo1 As ctlPlayerInfo
+    Friend WithEvents toolMoveNow As ToolStripButton
+    Friend WithEvents mnuClock As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As ToolStripSeparator
+    Friend WithEvents toolAnalyseAll As ToolStripButton
+    Friend WithEvents toolAnalyseInfinite As ToolStripButton
+    Friend WithEvents ToolStripSeparator7 As ToolStripSeparator
+    ''' <summary>
+    ''' This is a hosted ActiveX control. The Winsock COM control must be registered on the machine
+    ''' and the form created on an STA thread, or creating the form fails. Its events arrive through
+    ''' the AxMSWinsockLib wrapper.
+    ''' </summary>
+    Friend WithEvents AxWinsock1 As AxMSWinsockLib.AxWinsock
+    Friend WithEvents CtlShowHelp1 As ctlShowHelp
+    Friend WithEvents toolWhite As ToolStripButton
+    Friend WithEvents toolBlack As ToolStripButton
+    Friend WithEvents toolSetup As ToolStripButton
+    Friend WithEvents mnuGameModeAnalyse As ToolStripMenuItem
+    Friend WithEvents mnuUndoRegistration As ToolStripMenuItem
+    Friend WithEvents mnuDatabases As ToolStripMenuItem
+    Friend WithEvents mnuMoreFixed As ToolStripMenuItem
+    ''' <summary>
+    ''' The level items are declared in two separate blocks and out of numeric order. Declaration
+    ''' order has no effect on the menus, because items appear in the order they are added to their
+    ''' parent's DropDownItems.
+    ''' </summary>
+    Friend WithEvents mnuLev8 As ToolStripMenuItem
+    Friend WithEvents mnuLev10 As ToolStripMenuItem
+    Friend WithEvents mnuLev12 As ToolStripMenuItem
+    Friend WithEvents mnuLev14 As ToolStripMenuItem
+    Friend WithEvents mnuCaption1 As ToolStripMenuItem
+    Friend WithEvents mnuCaption3 As ToolStripMenuItem
+    Friend WithEvents mnuCaption2 As ToolStripMenuItem
+    Friend WithEvents mnuLev16 As ToolStripMenuItem
+    Friend WithEvents mnuLev7 As ToolStripMenuItem
+    Friend WithEvents mnuLev9 As ToolStripMenuItem
+    Friend WithEvents mnuLev11 As ToolStripMenuItem
+    Friend WithEvents mnuLev13 As ToolStripMenuItem
+    Friend WithEvents mnuLev15 As ToolStripMenuItem
+    Friend WithEvents mnuPrint As ToolStripMenuItem
+    Friend WithEvents mnuPrintGame As ToolStripMenuItem
+    Friend WithEvents mnuBook As ToolStripMenuItem
+    Friend WithEvents toolHelp As ToolStripButton
+    Friend WithEvents mnuPDNStats As ToolStripMenuItem
+    Friend WithEvents mnuEvaluationRate As ToolStripMenuItem
+    Friend WithEvents mnuAllocatedTime As ToolStripMenuItem
+    Friend WithEvents mnuBenchmarkGametree As ToolStripMenuItem
+    Friend WithEvents mnuMakePattern As ToolStripMenuItem
+    Friend WithEvents mnuPasteImage As ToolStripMenuItem
+#End Region
+
+    ''' <summary>
+    ''' Bound by entry point name with no CharSet given, so strings are marshalled as ANSI and the
+    ''' ANSI export of ShellExecute is the one called. It is Shared, so callers need no form
+    ''' instance. Under Win32 the returned value is not a usable handle: above 32 means success, and
+    ''' 32 or below is an error code. Test it with ToInt64 rather than passing it on as a window.
+    ''' </summary>
+    <DllImport("shell32", EntryPoint:="ShellExecute")> _
+    Public Shared Function ShellExecute(ByVal hWnd As IntPtr, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As IntPtr
+    End Function
+End Class

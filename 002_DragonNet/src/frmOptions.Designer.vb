@@ -1,0 +1,61 @@
+Partial Class frmOptions
+	Inherits System.Windows.Forms.Form
+#Region "Windows Form Designer generated code "
+	Public WithEvents chkFieldNumbers As System.Windows.Forms.CheckBox
+	Public WithEvents cmbComment As System.Windows.Forms.ComboBox
+	Public WithEvents chkPDNShowAll As System.Windows.Forms.CheckBox
+	Public WithEvents chkHighLight As System.Windows.Forms.CheckBox
+	Public WithEvents chkStats As System.Windows.Forms.CheckBox
+	Public WithEvents chkSound As System.Windows.Forms.CheckBox
+	Public WithEvents cmbTutor As System.Windows.Forms.ComboBox
+	Public WithEvents Label3 As System.Windows.Forms.Label
+	Public WithEvents Label2 As System.Windows.Forms.Label
+	Public WithEvents Label1 As System.Windows.Forms.Label
+	Public WithEvents Label7 As System.Windows.Forms.Label
+	Public WithEvents Label8 As System.Windows.Forms.Label
+	Public WithEvents lblLanguage As System.Windows.Forms.Label
+	Public WithEvents Label16 As System.Windows.Forms.Label
+	Public WithEvents lblTutor As System.Windows.Forms.Label
+	Public WithEvents Label15 As System.Windows.Forms.Label
+	Public WithEvents Frame1 As System.Windows.Forms.GroupBox
+	Public WithEvents _SSTab1_TabPage0 As System.Windows.Forms.TabPage
+	Public WithEvents lstBoard As System.Windows.Forms.ListBox
+	Public WithEvents lstWhite As System.Windows.Forms.ListBox
+	Public WithEvents lstBlack As System.Windows.Forms.ListBox
+	Public WithEvents Label12 As System.Windows.Forms.Label
+	Public WithEvents Label13 As System.Windows.Forms.Label
+	Public WithEvents Label14 As System.Windows.Forms.Label
+	Public WithEvents Frame3 As System.Windows.Forms.GroupBox
+	Public WithEvents chkGraphicsTrans As System.Windows.Forms.CheckBox
+	Public WithEvents cmbGraphicsAA As System.Windows.Forms.ComboBox
+	Public WithEvents chkGraphicsShadows As System.Windows.Forms.CheckBox
+	Public WithEvents Label6 As System.Windows.Forms.Label
+	Public WithEvents Label9 As System.Windows.Forms.Label
+	Public WithEvents Label10 As System.Windows.Forms.Label
+	Public WithEvents Frame6 As System.Windows.Forms.GroupBox
+	Public WithEvents _SSTab1_TabPage1 As System.Windows.Forms.TabPage
+	Public WithEvents cmbOpt0 As System.Windows.Forms.ComboBox
+	Public WithEvents chkOpt0 As System.Windows.Forms.CheckBox
+	Public WithEvents cmbEngine As System.Windows.Forms.ComboBox
+	Public WithEvents txtIP As System.Windows.Forms.TextBox
+	Public WithEvents txtPort As System.Windows.Forms.TextBox
+	Public WithEvents Label5 As System.Windows.Forms.Label
+	Public WithEvents lblOpt0 As System.Windows.Forms.Label
+	Public WithEvents Label18 As System.Windows.Forms.Label
+	Public WithEvents Label19 As System.Windows.Forms.Label
+	Public WithEvents Label11 As System.Windows.Forms.Label
+	Public WithEvents lblLuMemUsage As System.Windows.Forms.Label
+	Public WithEvents Label21 As System.Windows.Forms.Label
+	Public WithEvents lblMemAvailable As System.Windows.Forms.Label
+	Public WithEvents lblTotMem As System.Windows.Forms.Label
+	Public WithEvents Frame2 As System.Windows.Forms.GroupBox
+	Public WithEvents chkDeleteDTW As System.Windows.Forms.CheckBox
+	Public WithEvents chkUseDB As System.Windows.Forms.CheckBox
+	Public WithEvents cmdGenerate As System.Windows.Forms.Button
+	Public WithEvents Label17 As System.Windows.Forms.Label
+	Public WithEvents Frame5 As System.Windows.Forms.GroupBox
+	Public WithEvents _SSTab1_TabPage2 As System.Windows.Forms.TabPage
+	Public WithEvents SSTab1 As System.Windows.Forms.TabControl
+	Public WithEvents cmdClose As System.Windows.Forms.Button
+#End Region
+End Class
