@@ -1,5 +1,5 @@
 Imports System.Runtime.InteropServices
-Imports cSharpBoard
+Imports cSharpDragon
 Imports Microsoft.Win32
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
@@ -225,4 +225,73 @@ Partial Public Class frmMain
     <DllImport("shell32", EntryPoint:="ShellExecute")> _
     Public Shared Function ShellExecute(ByVal hWnd As IntPtr, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As IntPtr
     End Function
+    Public Sub New()
+        formBase = New clsFormBase(Me, True)
+        InitializeComponent()
+    End Sub
+
+    ''' <summary>
+    ''' Joins the parts (engine link, board, analyses), loads the options and starts the default
+    ''' engine of the options while frmConnect shows.
+    ''' </summary>
+    Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        frmInterface = engineInterface
+        board = ctlPosition
+        ctlPosition.engineInterface = engineInterface
+        showPV.engineInterface = engineInterface
+        panelLocationAnalyses = New windowLocation("analyses")
+        CtlShowHelp1.Visible = False
+        frmOptions.loadSettings()
+        layoutPanels()
+        loaded = True
+        For Each en As engine In frmOptions.cmbEngine.Items
+            If en.isDefault Then startEngine(en, True) : Exit For
+        Next
+    End Sub
+
+    ''' <summary>A line of text in the status bar.</summary>
+    Public Sub status(text As String)
+        _status_Panel5.Text = text
+    End Sub
+
+    ''' <summary>
+    ''' Stacks the visible parts beside the board: clocks, setup legend and console at the top, the
+    ''' score graph at the bottom, the notation in between.
+    ''' </summary>
+    Private Sub layoutPanels()
+        Dim p As SplitterPanel = splitBoard.Panel2
+        Dim y As Integer = 0
+        For Each c As Control In {CtlPlayerInfo1, CtlShowHelp1, engineInterface}
+            If c.Visible Then c.SetBounds(0, y, p.ClientSize.Width, c.Height) : y += c.Height
+        Next
+        Dim bottom As Integer = p.ClientSize.Height
+        If CtlGraph1.Visible Then bottom -= CtlGraph1.Height : CtlGraph1.SetBounds(0, bottom, p.ClientSize.Width, CtlGraph1.Height)
+        game.SetBounds(0, y, p.ClientSize.Width, Math.Max(bottom - y, 20))
+    End Sub
+
+    Private Sub splitBoard_Panel2_Resize(sender As Object, e As EventArgs) Handles splitBoard.Panel2.Resize
+        If loaded Then layoutPanels()
+    End Sub
+
+    Public Sub mnuBack_Click(sender As Object, e As EventArgs) Handles mnuBack.Click, toolBack.Click
+        frmInterface.sendDragon("forward -1")
+    End Sub
+
+    Public Sub mnuForward_Click(sender As Object, e As EventArgs) Handles mnuForward.Click, toolForward.Click
+        frmInterface.sendDragon("forward 1")
+    End Sub
+
+    ''' <summary>Opens the options on the given tab; modal when the caller is a dialog itself.</summary>
+    Public Sub showOptions(page As Integer, modal As Boolean)
+        If page >= 0 And page < frmOptions.SSTab1.TabPages.Count Then frmOptions.SSTab1.SelectedIndex = page
+        If modal Then frmOptions.ShowDialog() Else frmOptions.Show(Me)
+    End Sub
+
+    ''' <summary>Shows the score graph below the notation.</summary>
+    Public Sub activateScoreGraph()
+        mnuScoreGraf.Checked = True
+        CtlGraph1.Visible = True
+        layoutPanels()
+        frmInterface.sendDragon("requestgametree")
+    End Sub
 End Class

@@ -340,4 +340,9 @@ Partial Class frmOptions
         nOpt = 0
 
     End Sub
+    ''' <summary>Keeps the notation's orientation (table or text) in the settings.</summary>
+    Sub saveOrientation()
+        settings.setValue("options", "chkpdnastable", CStr(chkPdnAsTable.CheckState))
+        frmMain.game.renderGameTree()
+    End Sub
 End Class

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
-Public Class frmPDNStats
+Partial Public Class frmPDNStats
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.

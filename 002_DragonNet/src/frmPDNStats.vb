@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Its only control, txtCom, filling the window, comes from InitializeComponent.
 ''' </summary>
-Public Class frmPDNStats
+Partial Public Class frmPDNStats
 
 End Class

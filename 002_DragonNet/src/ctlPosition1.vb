@@ -1,0 +1,74 @@
+Imports cSharpDragon
+
+''' <summary>
+''' The main board: hosts the C# board control bd, fills it with the engine's position and legal
+''' moves, and sends the user's move to the engine.
+''' </summary>
+Public Class ctlPosition1
+    Inherits UserControl
+
+    Public WithEvents bd As New ctlBoard With {.Dock = DockStyle.Fill}
+    Public Property engineInterface As ctlInterface
+    Public Property fullScreenMode As Boolean
+    Private position As String = "bbbbbbbbbbbbbbbbbbbbeeeeeeeeeewwwwwwwwwwwwwwwwwwww"
+
+    Public Sub New()
+        Controls.Add(bd)
+    End Sub
+
+    Public Property setupMode As Boolean
+        Get
+            Return bd.setupMode
+        End Get
+        Set(value As Boolean)
+            bd.setupMode = value
+        End Set
+    End Property
+
+    ''' <summary>The brush for the field numbers on a background: "" is the plain board.</summary>
+    Public Shared Function fieldNumberBrush(value As String) As SolidBrush
+        If value = "" Then Return New SolidBrush(Color.FromArgb(60, 255, 255, 255))
+        Return New SolidBrush(Color.FromArgb(200, 255, 255, 255))
+    End Function
+
+    ''' <summary>Takes the engine's "p|position|colour|move|move..." message.</summary>
+    Public Sub showPosition(message As String)
+        Dim f() As String = Split(message, "|")
+        position = f(1)
+        curPos.gameColor = Val(f(2))
+        bd.movelist.clear()
+        For i As Integer = 3 To f.GetUpperBound(0)
+            If f(i) <> "" Then bd.movelist.add(f(i))
+        Next
+        drawBoard(False)
+    End Sub
+
+    ''' <summary>Animates the engine's move on the board before its new position arrives.</summary>
+    Public Sub showEngineMove(move As String)
+        bd.movelist.clear()
+        bd.showMove(move)
+    End Sub
+
+    ''' <summary>Puts the position on the board with the options' colours and field numbers and redraws.</summary>
+    Public Sub drawBoard(force As Boolean)
+        For i As Integer = 1 To 50
+            Select Case Mid(position, i, 1)
+                Case "w" : bd.brd(i) = piecetype.whiteMan
+                Case "W" : bd.brd(i) = piecetype.whiteKing
+                Case "b" : bd.brd(i) = piecetype.blackMan
+                Case "B" : bd.brd(i) = piecetype.blackKing
+                Case Else : bd.brd(i) = piecetype.empty
+            End Select
+        Next
+        If frmOptions.lblColor(5) IsNot Nothing Then
+            bd.visuals.showFieldNumbers = frmOptions.chkFieldNumbers.Checked
+            bd.highLightLastmove = frmOptions.chkHighLight.Checked
+            bd.visuals.backColor = frmOptions.lblColor(0).BackColor
+        End If
+        bd.Invalidate()
+    End Sub
+
+    Private Sub bd_moveDone(sender As Object, e As ctlBoard.moveEventArgs) Handles bd.moveDone
+        engineInterface.sendDragon("move " & e.move.strMove)
+    End Sub
+End Class

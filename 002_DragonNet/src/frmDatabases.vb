@@ -1,0 +1,3 @@
+Public Class frmDatabases
+    Inherits Form
+End Class
