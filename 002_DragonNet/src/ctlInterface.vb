@@ -189,7 +189,21 @@ Public Class ctlInterface
                 If vpiece(line, 2) = "clear" Then frmOptions.clearOptions() Else frmOptions.addOption(vpiece(line, 2))
             Case "tutor"
                 frmTutor.showtutor(Mid(line, 7))
-            Case "info", "end"
+            Case "small"
+                frmMain.showSmallBoard(vpiece(line, 2))
+            Case "end"
+                frmMain.gameEnded(vpiece(line, 2))
+            Case "anadone"
+                frmMain.gameAnalysed(vpiece(line, 2))
+            Case "pong"
+                frmMain.showPing(vpiece(line, 2))
+            Case "graph"
+                frmMain.showGraph(line)
+            Case "book"
+                frmMain.showBookMoves(line)
+            Case "dbprogress"
+                frmDatabases.showProgress(Val(vpiece(line, 2)), vpiece(line, 3))
+            Case "info"
                 frmMain.status(vpiece(line, 2))
         End Select
     End Sub

@@ -1,3 +1,6 @@
 Public Class frmDatabases
     Inherits Form
+
+    Public Sub showProgress(percent As Double, text As String)
+    End Sub
 End Class

@@ -95,6 +95,21 @@ Friend Module modMain
         Application.EnableVisualStyles()
         If language < enLanguage.english Or language > enLanguage.russian Then frmSelectLanguage.ShowDialog()
         initTrans()
+        Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
+        AddHandler Application.ThreadException, AddressOf showError
         Application.Run(frmMain)
+    End Sub
+
+    ''' <summary>
+    ''' An error nothing else handled: frmErrorSituation offers a report, and restarts the program or
+    ''' ends it.
+    ''' </summary>
+    Private Sub showError(sender As Object, e As Threading.ThreadExceptionEventArgs)
+        frmErrorSituation.Label1.Text = e.Exception.Message
+        frmErrorSituation.ShowDialog()
+        If frmErrorSituation.okPressed Then
+            Process.Start(Application.ExecutablePath, String.Join(" ", Environment.GetCommandLineArgs().Skip(1).Select(Function(a) """" & a & """")))
+        End If
+        End
     End Sub
 End Module

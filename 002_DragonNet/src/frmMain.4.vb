@@ -1,0 +1,5 @@
+''' <summary>
+''' File menu: new, open, save, print, recent files, manual entry, exit.
+''' </summary>
+Partial Public Class frmMain
+End Class

@@ -1,0 +1,7 @@
+''' <summary>
+''' Edit, Analyse and Level menus and the score graph.
+''' </summary>
+Partial Public Class frmMain
+    Public Sub gameAnalysed(batch As String)
+    End Sub
+End Class

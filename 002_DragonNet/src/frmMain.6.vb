@@ -1,0 +1,7 @@
+''' <summary>
+''' View, Window and Help menus, options and profiles.
+''' </summary>
+Partial Public Class frmMain
+    Public Sub showBookMoves(message As String)
+    End Sub
+End Class

@@ -1,0 +1,91 @@
+Imports System.Threading
+Imports System.Windows.Forms
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the program's main window once, on one UI thread with its own message loop, joined to the
+''' stand-in engine (out/engine) on a free loopback port, as modMain.Main would. Tests act on the
+''' forms through ui() and wait for the engine's answers with waitFor().
+''' </summary>
+Public Module ProgramFixture
+    Private uiForm As Form
+    Private started As Boolean
+
+    ''' <summary>Runs code on the UI thread and returns its result.</summary>
+    Public Function ui(Of T)(f As Func(Of T)) As T
+        startUi()
+        Return CType(uiForm.Invoke(f), T)
+    End Function
+
+    Public Sub ui(a As Action)
+        startUi()
+        uiForm.Invoke(a)
+    End Sub
+
+    Private Sub startUi()
+        If uiForm IsNot Nothing Then Return
+        Dim ready As New ManualResetEvent(False)
+        Dim th As New Thread(Sub()
+                                 uiForm = New Form With {.ShowInTaskbar = False}
+                                 Dim h = uiForm.Handle
+                                 ready.Set()
+                                 Application.Run()
+                             End Sub)
+        th.IsBackground = True
+        th.SetApartmentState(ApartmentState.STA)
+        th.Start()
+        ready.WaitOne()
+    End Sub
+
+    ''' <summary>Waits until the condition (checked on the UI thread) holds, at most the given seconds.</summary>
+    Public Sub waitFor(cond As Func(Of Boolean), Optional seconds As Integer = 20)
+        Dim until As Date = Now.AddSeconds(seconds)
+        While Not ui(cond)
+            If Now > until Then Assert.True(False, "timed out waiting")
+            Thread.Sleep(20)
+        End While
+    End Sub
+
+    ''' <summary>A loopback port nobody listens on.</summary>
+    Public Function freePort() As Integer
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        freePort = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+    End Function
+
+    ''' <summary>The program's main window, the default instance its own code uses.</summary>
+    Public Function mainForm() As frmMain
+        Return DragonNet.My.MyProject.Forms.frmMain
+    End Function
+
+    ''' <summary>
+    ''' Starts the stand-in engine on a free loopback port, points the options at that port, opens the
+    ''' main window and waits until it is connected. drgDir is the tests' own folder, which holds no
+    ''' engine, so the window's own engine start finds nothing and the link reaches the test's engine.
+    ''' </summary>
+    Public Sub startProgram()
+        If Not started Then
+            started = True
+            Dim dir As String = IO.Path.GetDirectoryName(GetType(ProgramFixture).Assembly.Location)
+            Dim port As Integer = freePort()
+            Dim engine As Process = Process.Start(New ProcessStartInfo(IO.Path.Combine(dir, "..", "engine", "dragon64r.exe"), "-port " & port) With {.UseShellExecute = False})
+            AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() engine.Kill()
+            ui(Sub()
+                   guiPath = dir
+                   drgDir = dir
+                   settings = New clsSettings("test")
+                   settings.setValue("options", "txtport", CStr(port))
+                   initTrans()
+                   mainForm.Show()
+               End Sub)
+        End If
+        waitFor(Function() frmInterface.connected AndAlso curGame.plGameTree.listCount > 0)
+    End Sub
+
+    ''' <summary>Sends a command to the engine as the program does.</summary>
+    Public Sub send(command As String)
+        ui(Sub() frmInterface.sendDragon(command))
+    End Sub
+End Module
