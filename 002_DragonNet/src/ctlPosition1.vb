@@ -10,11 +10,23 @@ Public Class ctlPosition1
     Public WithEvents bd As New ctlBoard With {.Dock = DockStyle.Fill}
     Public Property engineInterface As ctlInterface
     Public Property fullScreenMode As Boolean
-    Private position As String = "bbbbbbbbbbbbbbbbbbbbeeeeeeeeeewwwwwwwwwwwwwwwwwwww"
+    Private shownPosition As String = "bbbbbbbbbbbbbbbbbbbbeeeeeeeeeewwwwwwwwwwwwwwwwwwww"
+    Friend setupColor As enGameColor
 
     Public Sub New()
         Controls.Add(bd)
     End Sub
+
+    ''' <summary>The position shown, 50 characters (b, w, B, W, e) from field 1; setting it redraws.</summary>
+    Public Property position As String
+        Get
+            Return shownPosition
+        End Get
+        Set(value As String)
+            shownPosition = value
+            drawBoard(False)
+        End Set
+    End Property
 
     Public Property setupMode As Boolean
         Get
@@ -34,7 +46,7 @@ Public Class ctlPosition1
     ''' <summary>Takes the engine's "p|position|colour|move|move..." message.</summary>
     Public Sub showPosition(message As String)
         Dim f() As String = Split(message, "|")
-        position = f(1)
+        shownPosition = f(1)
         curPos.gameColor = Val(f(2))
         bd.movelist.clear()
         For i As Integer = 3 To f.GetUpperBound(0)
@@ -52,7 +64,7 @@ Public Class ctlPosition1
     ''' <summary>Puts the position on the board with the options' colours and field numbers and redraws.</summary>
     Public Sub drawBoard(force As Boolean)
         For i As Integer = 1 To 50
-            Select Case Mid(position, i, 1)
+            Select Case Mid(shownPosition, i, 1)
                 Case "w" : bd.brd(i) = piecetype.whiteMan
                 Case "W" : bd.brd(i) = piecetype.whiteKing
                 Case "b" : bd.brd(i) = piecetype.blackMan

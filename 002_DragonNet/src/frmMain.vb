@@ -242,6 +242,10 @@ Partial Public Class frmMain
         panelLocationAnalyses = New windowLocation("analyses")
         CtlShowHelp1.Visible = False
         frmOptions.loadSettings()
+        initPlay()
+        initFiles()
+        initLevels()
+        initView()
         layoutPanels()
         loaded = True
         For Each en As engine In frmOptions.cmbEngine.Items
