@@ -5,6 +5,4 @@ Partial Public Class frmMain
     Private Sub initLevels()
     End Sub
 
-    Public Sub gameAnalysed(batch As String)
-    End Sub
 End Class
