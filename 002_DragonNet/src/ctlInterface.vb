@@ -24,6 +24,7 @@ Public Class ctlInterface
     Private client As TcpClient
     Private received As String = ""
     Private connectUntil As Date
+    Private resendGame As Boolean
 
     Public Sub New()
         Controls.Add(txtOutput)
@@ -61,7 +62,18 @@ Public Class ctlInterface
 
     ''' <summary>Ends the engine and starts the one chosen in the options again.</summary>
     Public Sub rebootEngine()
+        resendGame = curGame.plGameTree.listCount > 1
         startEngine(frmOptions.cmbEngine.SelectedItem, True)
+    End Sub
+
+    ''' <summary>Gives the new engine the game shown: its FEN tag when it has one, then its move text.</summary>
+    Private Sub sendGame()
+        Dim moves As String = ""
+        For Each l As String In Split(frmMain.game.getPDNString("PDN", True, False), vbCrLf)
+            If Strings.Left(l, 5) = "[Fen " Then sendGuide("fen " & Piece(l, """", 2))
+            If Strings.Left(l, 1) <> "[" Then moves &= l & " "
+        Next
+        sendGuide("pdn " & moves)
     End Sub
 
     Private Sub closeLink()
@@ -127,6 +139,8 @@ Public Class ctlInterface
             frmConnect.Hide()
             frmMain.status(tr("Connected to %1", currentEngine.description))
             frmOptions.commitOptions()
+            If resendGame Then sendGame()
+            resendGame = False
         End If
         readLines()
     End Sub
