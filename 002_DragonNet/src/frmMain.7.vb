@@ -47,7 +47,7 @@ Partial Public Class frmMain
     Private Sub mnuUndoRegistration_Click(sender As Object, e As EventArgs) Handles mnuUndoRegistration.Click
         If GetAllSettings(My.Application.Info.Title, "registration") IsNot Nothing Then DeleteSetting(My.Application.Info.Title, "registration")
         bPaidMode = False
-        status(tr("No registration is stored; Dragon runs unregistered"))
+        status(tr("The registration is undone; Dragon runs unregistered"))
     End Sub
 
     ''' <summary>graph|title|x,y|x,y...: the points in frmGraph, its axes at zero.</summary>
