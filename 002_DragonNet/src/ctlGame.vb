@@ -962,7 +962,7 @@ Public Class ctlGame
                 frmMain.dialogSave.CheckPathExists = True
                 frmMain.dialogSave.OverwritePrompt = False
                 frmMain.dialogSave.Filter = ModTranslate.tr("Draughts game", "", "", "", "", "", "") & " (*.pdn)|*.pdn|" & ModTranslate.tr("Webpage", "", "", "", "", "", "") & " (*.html)|*.html"
-                frmMain.dialogSave.ShowDialog()
+                If frmMain.dialogSave.ShowDialog() <> DialogResult.OK Then Return False
                 filename = frmMain.dialogSave.FileName
             Else
                 filename = frmAnalyseGame.lblOutfile.Text

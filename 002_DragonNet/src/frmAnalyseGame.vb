@@ -120,13 +120,13 @@ Friend Class frmAnalyseGame
             If time = CDbl("99999999") Then
                 MsgBox(tr("In batch mode, thinking time can not be unlimited|In batch mode mag de bedenktijd niet onbeperkt zijn", "", "", "", "", "", ""))
                 Exit Sub
-            ElseIf lblOut.Text = "" Then
+            ElseIf lblOutfile.Text = "" Then
                 MsgBox(tr("Please select a output file|Selecteer een uitvoer bestand", "", "", "", "", "", ""))
                 Exit Sub
-            ElseIf lblIn.Text = "" Then
+            ElseIf lblInFile.Text = "" Then
                 MsgBox(tr("Please select a input file|Selecteer een invoer bestand", "", "", "", "", "", ""))
                 Exit Sub
-            ElseIf LCase(lblIn.Text) = LCase(lblOut.Text) Then
+            ElseIf LCase(lblInFile.Text) = LCase(lblOutfile.Text) Then
                 MsgBox(tr("In- and output files can not be the same|Selecteer aparte in- en uitvoer bestanden", "", "", "", "", "", ""))
                 Exit Sub
             End If
