@@ -230,6 +230,7 @@ Partial Public Class ctlOptions
         cmbLanguage.Items.Add("Nederlands/dutch")
         cmbLanguage.Items.Add("Français")
         cmbLanguage.Items.Add("Lithuanian")
+        cmbLanguage.Items.Add("русский (russian)")
         If language > 0 And language <= cmbLanguage.Items.Count Then cmbLanguage.SelectedIndex = CInt(language) - 1 Else cmbLanguage.SelectedIndex = 0
         afterLanguage()
 

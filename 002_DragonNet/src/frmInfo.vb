@@ -126,7 +126,7 @@ Friend Class frmInfo
 			message = "http://draughts-home.example/draughts/index-du.html"
 		End If
 		Try
-			System.Diagnostics.Process.Start(message)
+			frmMain.ShellExecute(IntPtr.Zero, "open", message, "", "", 1)
 		Catch ex As Exception
 			' A failure to open the browser is shown in a message box instead of being thrown, so
 			' the window stays open.

@@ -1,0 +1,91 @@
+Imports System.Drawing
+
+''' <summary>The options, profiles, language and Window menu as the main window joins them.</summary>
+Public Class ViewWindowTests
+    Private Const title As String = "DragonNet"
+
+    <Fact>
+    Public Sub AColourSavedWithCloseReachesTheSettingsAndTheNotationAndCancelRestoresIt()
+        startProgram()
+        ' A colour the notation does not show yet (the settings outlive a run); read before the
+        ' engine's answer to the options can redraw the notation.
+        Dim chosen As Color = If(ui(Function() mainForm.game.picGame1.BackColor.ToArgb()) = Color.Khaki.ToArgb(), Color.Wheat, Color.Khaki)
+        Dim notation As Color = ui(Function()
+                                       mainForm.showOptions(0, False)
+                                       modMain.frmOptions.lblColor(1).BackColor = chosen
+                                       modMain.frmOptions.cmdClose.PerformClick()
+                                       Return mainForm.game.picGame1.BackColor
+                                   End Function)
+        Assert.Equal(chosen.ToArgb(), notation.ToArgb())
+        Assert.False(ui(Function() modMain.frmOptions.Visible))
+        Assert.Equal(CStr(ColorTranslator.ToOle(chosen)), ui(Function() settings.getValue("options", "lblcolor1")))
+
+        ui(Sub()
+               mainForm.showOptions(0, False)
+               modMain.frmOptions.lblColor(1).BackColor = Color.Red
+               modMain.frmOptions.cmdCancel.PerformClick()
+               modMain.frmOptions.Hide()
+           End Sub)
+        Assert.Equal(chosen.ToArgb(), ui(Function() modMain.frmOptions.lblColor(1).BackColor.ToArgb()))
+        Assert.Equal(chosen.ToArgb(), ui(Function() mainForm.game.picGame1.BackColor.ToArgb()))
+    End Sub
+
+    <Fact>
+    Public Sub SwitchingTheProfileReadsThatProfilesOptions()
+        startProgram()
+        SaveSetting(title, "profile", "list", "vwtest")
+        SaveSetting(title, "vwtest-options", "lblcolor1", CStr(ColorTranslator.ToOle(Color.Plum)))
+        Try
+            Dim notation As Color = ui(Function()
+                                           mainForm.fillProfiles()
+                                           mainForm.toolProfile.SelectedItem = "vwtest"
+                                           Return mainForm.game.picGame1.BackColor
+                                       End Function)
+            Assert.Equal(Color.Plum.ToArgb(), notation.ToArgb())
+            Assert.Equal("vwtest", ui(Function() settings.profile))
+            Assert.Equal("vwtest", GetSetting(title, "profile", "current"))
+            Assert.Equal(Color.Plum.ToArgb(), ui(Function() modMain.frmOptions.lblColor(1).BackColor.ToArgb()))
+        Finally
+            DeleteSetting(title, "profile")
+            DeleteSetting(title, "vwtest-options")
+            ui(Sub()
+                   settings.profile = "test"
+                   modMain.frmOptions.loadSettings()
+                   mainForm.fillProfiles()
+               End Sub)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WithDutchSavedTrGivesTheDutchMenuTextAndEnglishForAMissingText()
+        startProgram()
+        Dim saved As String = GetSetting(title, "options", "language", "1")
+        Try
+            ui(Sub()
+                   Dim o As New ctlOptions
+                   o.loadSettings()
+                   o.cmbLanguage.SelectedIndex = 1
+                   o.Dispose()
+                   language = Val(GetSetting(title, "options", "language", "0"))
+                   Assert.Equal(enLanguage.dutch, language)
+                   Assert.Equal("Beel&d", tr("&View"))
+                   Assert.Equal("Measure framerate", tr("Measure framerate"))
+               End Sub)
+        Finally
+            ui(Sub() language = enLanguage.english)
+            SaveSetting(title, "options", "language", saved)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WindowConsoleHidesAndShowsTheConsoleWithItsCheck()
+        startProgram()
+        Dim shown As Boolean = ui(Function() mainForm.engineInterface.Visible)
+        ui(Sub() mainForm.mnuConsole.PerformClick())
+        Assert.Equal(Not shown, ui(Function() mainForm.engineInterface.Visible))
+        Assert.Equal(Not shown, ui(Function() mainForm.mnuConsole.Checked))
+        ui(Sub() mainForm.mnuConsole.PerformClick())
+        Assert.Equal(shown, ui(Function() mainForm.engineInterface.Visible))
+        Assert.Equal(shown, ui(Function() mainForm.mnuConsole.Checked))
+    End Sub
+End Class
