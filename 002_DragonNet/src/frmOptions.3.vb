@@ -197,6 +197,7 @@ Partial Class frmOptions
         cmbLanguage.Items.Add("Nederlands/dutch")
         cmbLanguage.Items.Add("Français")
         cmbLanguage.Items.Add("Lithuanian")
+        cmbLanguage.Items.Add("русский (russian)")
         ' language is 1-based. Anything outside 1 to the item count selects the first entry.
         If language > 0 And language <= cmbLanguage.Items.Count Then cmbLanguage.SelectedIndex = CInt(language) - 1 Else cmbLanguage.SelectedIndex = 0
         afterLanguage()

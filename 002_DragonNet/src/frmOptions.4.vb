@@ -267,6 +267,7 @@ no_color:
         ' with the restored colours.
         loadSettings()
         RaiseEvent onChange(True, False, False)
+        Me.Hide()
 
     End Sub
 
