@@ -7,8 +7,17 @@ Public Class frmDamExchangeAskIP
         SaveSetting(My.Application.Info.Title, "damexchange", "host", txtHost.Text)
         SaveSetting(My.Application.Info.Title, "damexchange", "port", txtPort.Text)
         Me.Hide()
+        ' Mono ends ShowDialog only on a DialogResult, not on Hide.
+        Me.DialogResult = DialogResult.OK
         frmDamExchange.init(frmDamExchange.enMode.connectToHost, txtHost.Text, CInt(txtPort.Text))
-        frmDamExchange.Show(frmMain)
+        ' The minimal interface as frmDamExchangeConnect.cmdHost_Click shows it.
+        If Val(GetSetting(My.Application.Info.Title, "damexchange", "minimalinterface", "1")) = 1 Then
+            frmMain.noInterface = True
+            frmMain.WindowState = FormWindowState.Minimized
+            frmDamExchange.Show()
+        Else
+            frmDamExchange.Show(frmMain)
+        End If
         frmDamExchange.Focus()
     End Sub
 

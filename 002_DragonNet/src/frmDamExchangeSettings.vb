@@ -15,7 +15,7 @@ Partial Public Class frmDamExchangeSettings
         If My.Computer.FileSystem.DirectoryExists(guiPath & "\dxp") Then
             Dim startPositionsFiles() As String = My.Computer.FileSystem.GetFiles(guiPath & "\dxp", FileIO.SearchOption.SearchAllSubDirectories, "*.pdn").ToArray()
             For Each s In startPositionsFiles
-                Dim bName As String = Piece(s, "\", pieceLen(s, "\"), 0)
+                Dim bName As String = IO.Path.GetFileName(s)
                 cmbStart.Items.Add(bName)
                 ' If no file name matches, "Default" stays selected. If several match, the last
                 ' one wins.

@@ -26,6 +26,7 @@
 '   requestgametree / bd             answer x|... / p|...
 '   winhistory                       accepted, no answer
 '   maxpv N | usedb N | setoption N V | tutormode N      stored (tutormode >0 = blunder check)
+'   dblimit N                        stored: endgame databases up to N pieces (0 none, 40 all)
 '   gamemode N                       0 computer vs human, 1 human vs human, 2 analyse, 3 computer vs computer
 '   level depth N | level time S | level game MIN MOVES | level unlimited      stored
 '   setclock W B                     set the clocks (seconds used, white, black), answer c|...
@@ -66,6 +67,17 @@
 '   end|<result>                     side to move has no legal move: 2-0 white wins, 0-2 black wins
 '   anadone|<batch flag>  pong|<X>  dbprogress|<percent>|<text>  book|<move>|...  info|<text>
 '   graph|<title>|x,y|...            points for a graph window
+'
+' DamExchange peer (instead of the above): -dxp host [-dxpport P] waits on 127.0.0.1:P (default 27531),
+' -dxp client -dxphost H [-dxpport P] connects to H:P; -dxpinit N: it is the Initiator and sends one
+' GAMEREQ (the program white, 1 minute, N moves, normal start). Messages are NUL-terminated ASCII (layer 1);
+' it answers the layer 2 messages (see Dxp.vb):
+'   R (GAMEREQ)  -> A<name>0 (accepted), then CGood luck, have fun! and its first move when on move
+'   A<name>0     -> (after its own GAMEREQ) the same start
+'   M<time><from><to><n><captured>  -> plays it, answers with its first legal move: M0000<from><to><n><captured>
+'   no legal move on its turn -> E10 (resigns);  E<r><s> -> E00 (confirmed), game over
+'   B<move nr><W|Z> -> K0 and back to that position (K2 when no game runs or no such position)
+'   C<text>      -> ignored
 
 Module Engine
     Private tree As New GameTree(Rules.StartPosition, 0)
@@ -73,7 +85,7 @@ Module Engine
     Private tutorMode As Integer = 0
     Private autoplay As Boolean = False
     Private ReadOnly autoplayTimer As New System.Diagnostics.Stopwatch()
-    Private ReadOnly stored As New Dictionary(Of String, String)   ' maxpv, usedb, level, setoption N
+    Private ReadOnly stored As New Dictionary(Of String, String)   ' maxpv, usedb, level, dblimit, setoption N
     Private ReadOnly used(1) As Double                               ' seconds used, white and black
     Private ReadOnly turnClock As System.Diagnostics.Stopwatch = System.Diagnostics.Stopwatch.StartNew()   ' time of the side to move
     Private writer As StreamWriter
@@ -81,6 +93,10 @@ Module Engine
     Private Const EndOfInput As String = ChrW(0)
 
     Sub Main(args As String())
+        If args.Any(Function(a) a.ToLower() = "-dxp") Then
+            Dxp.Run(args)
+            Exit Sub
+        End If
         Dim port = 27533
         For i = 0 To args.Length - 2
             If args(i).ToLower() = "-port" Then port = CInt(Val(args(i + 1)))
@@ -172,7 +188,7 @@ Module Engine
             Case "bd"
                 Send(BoardMessage())
             Case "winhistory"
-            Case "maxpv", "usedb", "level"
+            Case "maxpv", "usedb", "level", "dblimit"
                 stored(w(0).ToLower()) = rest
             Case "setoption"
                 If w.Length > 2 Then stored("option " & w(1)) = w(2)
