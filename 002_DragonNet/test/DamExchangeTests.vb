@@ -8,8 +8,7 @@ Public Class DamExchangeTests
     End Function
 
     Private Function startPeer(args As String) As Process
-        Dim dir As String = IO.Path.GetDirectoryName(GetType(DamExchangeTests).Assembly.Location)
-        Return Process.Start(New ProcessStartInfo(IO.Path.Combine(dir, "..", "engine", "dragon64r.exe"), args) With {.UseShellExecute = False})
+        Return startStandIn(args)
     End Function
 
     Private Function savedGame() As clsGame

@@ -70,8 +70,7 @@ Public Module ProgramFixture
             started = True
             Dim dir As String = IO.Path.GetDirectoryName(GetType(ProgramFixture).Assembly.Location)
             Dim port As Integer = freePort()
-            Dim engine As Process = Process.Start(New ProcessStartInfo(IO.Path.Combine(dir, "..", "engine", "dragon64r.exe"), "-port " & port) With {.UseShellExecute = False})
-            AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() engine.Kill()
+            startStandIn("-port " & port)
             ui(Sub()
                    guiPath = dir
                    drgDir = dir
@@ -83,6 +82,20 @@ Public Module ProgramFixture
         End If
         waitFor(Function() frmInterface.connected AndAlso curGame.plGameTree.listCount > 0)
     End Sub
+
+    ''' <summary>
+    ''' Starts the stand-in engine (out/engine) with the given arguments; its output goes to a pipe of
+    ''' this process, and it is ended when the tests are done.
+    ''' </summary>
+    Public Function startStandIn(args As String) As Process
+        Dim dir As String = IO.Path.GetDirectoryName(GetType(ProgramFixture).Assembly.Location)
+        Dim p As Process = Process.Start(New ProcessStartInfo(IO.Path.Combine(dir, "..", "engine", "dragon64r.exe"), args) With
+                                         {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        AddHandler AppDomain.CurrentDomain.DomainUnload, Sub()
+                                                             If Not p.HasExited Then p.Kill()
+                                                         End Sub
+        Return p
+    End Function
 
     ''' <summary>Sends a command to the engine as the program does.</summary>
     Public Sub send(command As String)
