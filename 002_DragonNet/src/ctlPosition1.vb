@@ -33,7 +33,9 @@ Public Class ctlPosition1
             Return bd.setupMode
         End Get
         Set(value As Boolean)
+            Dim leaving As Boolean = bd.setupMode And Not value
             bd.setupMode = value
+            If leaving Then engineInterface.sendDragon("setup " & shownPosition & " " & CInt(setupColor))
         End Set
     End Property
 
@@ -78,6 +80,17 @@ Public Class ctlPosition1
             bd.visuals.backColor = frmOptions.lblColor(0).BackColor
         End If
         bd.Invalidate()
+    End Sub
+
+    ''' <summary>Setup mode (ctlShowHelp's legend): the left button puts white man, king, empty in turn,
+    ''' the right button black man, king, empty, the wheel browses through all pieces.</summary>
+    Private Sub bd_fieldMouseDown(sender As Object, e As MouseEventArgs, fieldNr As Integer, ByRef cancelDrag As Boolean) Handles bd.fieldMouseDown, bd.fieldMouseWheel
+        If Not setupMode Or fieldNr < 1 Then Exit Sub
+        Dim cycle As String = "ewWbB"
+        If e.Delta < 0 Then cycle = "BbWwe"
+        If e.Delta = 0 Then cycle = If(e.Button = MouseButtons.Right, "bBe", "wWe")
+        Mid(shownPosition, fieldNr, 1) = Mid(cycle & cycle, InStr(cycle, Mid(shownPosition, fieldNr, 1)) + 1, 1)
+        drawBoard(False)
     End Sub
 
     Private Sub bd_moveDone(sender As Object, e As ctlBoard.moveEventArgs) Handles bd.moveDone

@@ -9,6 +9,7 @@ Public Class ctlShowPv
 
     Public Sub New()
         Controls.Add(lstPv)
+        Dock = DockStyle.Fill
     End Sub
 
     ''' <summary>Takes "pv|clear" or "pv|nr|score|depth|moves"; line nr (from 1) is replaced or added.</summary>

@@ -1,0 +1,103 @@
+Imports System.Windows.Forms
+Imports cSharpDragon
+
+''' <summary>Playing on the board, navigating, variants and comments, with the stand-in engine.</summary>
+Public Class PlayTests
+    Implements IDisposable
+
+    ''' <summary>Each test leaves a new game in computer vs human mode behind, as the program starts.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        ui(Sub() mainForm.mnuGameMode0.PerformClick())
+        send("newgame")
+        waitFor(Function() board.position = "bbbbbbbbbbbbbbbbbbbbeeeeeeeeeewwwwwwwwwwwwwwwwwwww" And curGame.plGameTree.listCount = 1)
+    End Sub
+
+    ''' <summary>A new game in human vs human mode, then the given moves (clsMove strings).</summary>
+    Private Sub newGame(ParamArray moves() As String)
+        startProgram()
+        ui(Sub() mainForm.mnuGameMode1.PerformClick())
+        send("newgame")
+        For Each m In moves
+            send("move " & m)
+        Next
+        waitFor(Function() curGame.plGameTree.listCount = moves.Length + 1 And curGame.currentGameTreeNode = moves.Length)
+    End Sub
+
+    <Fact>
+    Public Sub AClickOnTheBoardPlaysTheMoveIntoTheNotation()
+        newGame()
+        waitFor(Function() board.bd.movelist.Count = 9)
+        ' field 26 is the end of one move only (31-26): a click there plays it
+        ui(Sub()
+               Dim p As Drawing.Point = board.bd.getLocationCenter(26)
+               GetType(ctlBoard).GetMethod("Usercontrol_MouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                   Invoke(board.bd, {board.bd, New MouseEventArgs(MouseButtons.Left, 1, p.X, p.Y, 0)})
+           End Sub)
+        waitFor(Function() curGame.plGameTree(1, 2) = "31-26" And curGame.currentGameTreeNode = 1)
+        waitFor(Function() board.bd.brd(26) = piecetype.whiteMan And board.bd.brd(31) = piecetype.empty)
+    End Sub
+
+    <Fact>
+    Public Sub BackRedoFirstAndLastMoveMoveTheCurrentNode()
+        newGame("32 28 0 0", "18 22 0 0")
+        ui(Sub() mainForm.mnuBack.PerformClick())
+        waitFor(Function() curGame.currentGameTreeNode = 1)
+        ui(Sub() mainForm.mnuForward.PerformClick())
+        waitFor(Function() curGame.currentGameTreeNode = 2)
+        ui(Sub() mainForm.mnuBackAll.PerformClick())
+        waitFor(Function() curGame.currentGameTreeNode = 0)
+        ui(Sub() mainForm.mnuLastMove.PerformClick())
+        waitFor(Function() curGame.currentGameTreeNode = 2)
+    End Sub
+
+    <Fact>
+    Public Sub DeleteVariantRemovesTheSideLine()
+        newGame("32 28 0 0", "18 22 0 0")
+        send("forward -1")
+        send("move 16 21 0 0")
+        waitFor(Function() curGame.plGameTree.listCount = 4 And curGame.currentGameTreeNode = 3)
+        ui(Sub() mainForm.mnuDelVariant.PerformClick())
+        waitFor(Function() curGame.plGameTree.listCount = 3)
+        Assert.Equal("18-22", ui(Function() curGame.plGameTree(2, 2)))
+        Assert.Equal(1, ui(Function() curGame.currentGameTreeNode))
+    End Sub
+
+    <Fact>
+    Public Sub InsertCommentPutsTheTextIntoThePdn()
+        newGame("32 28 0 0")
+        ' the dialog is modal: a timer on the UI thread fills it and presses OK
+        ui(Sub()
+               Dim t As New Timer With {.Interval = 100}
+               AddHandler t.Tick, Sub()
+                                      Dim f As frmComment = DragonNet.My.MyProject.Forms.frmComment
+                                      If Not f.Visible Then Exit Sub
+                                      t.Stop()
+                                      f.Text1.Text = "a good start"
+                                      f.cmdOK.PerformClick()
+                                  End Sub
+               t.Start()
+               mainForm.mnuComment.PerformClick()
+           End Sub)
+        waitFor(Function() curGame.plGameTree(1, 11) = "a good start")
+        Assert.Contains("a good start}", ui(Function() mainForm.game.getPDNString("PDN")))
+    End Sub
+
+    <Fact>
+    Public Sub ACaptureIsForcedOnTheBoard()
+        startProgram()
+        send("fen W:W28,32,45:B23,5")
+        waitFor(Function() board.position.Chars(22) = "b"c And board.bd.movelist.Count > 0)
+        Assert.Equal(1, ui(Function() board.bd.movelist.Count))
+        Assert.Equal("28 19 1 23 0", ui(Function() board.bd.movelist.Item(0).strMove))
+    End Sub
+
+    <Fact>
+    Public Sub AManOnTheFarRowIsShownAsAKing()
+        startProgram()
+        ui(Sub() mainForm.mnuGameMode1.PerformClick())
+        send("fen W:W7:B40")
+        waitFor(Function() board.bd.brd(7) = piecetype.whiteMan)
+        send("move 7 2 0 0")
+        waitFor(Function() board.bd.brd(2) = piecetype.whiteKing)
+    End Sub
+End Class
