@@ -117,7 +117,7 @@ Public Class ctlGame
     Public Event mainComment(sender As System.Object, e As System.EventArgs)
     Public Event mainCheckAnalyse()
 
-    Dim bm As New Bitmap(500, 1000, Imaging.PixelFormat.Format24bppRgb)
+    Dim bm As New Bitmap(500, 1000, Imaging.PixelFormat.Format32bppArgb)
     Private Sub ctlGame_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Left Then
             frmMain.mnuBack_Click(sender, New EventArgs)
@@ -136,7 +136,7 @@ Public Class ctlGame
     Private Sub increaseBitmapSize(newWidth As Integer, newHeight As Integer)
         If newHeight <= 0 Then Exit Sub
         If newWidth <= 0 Then Exit Sub
-        bm = New Bitmap(newWidth, newHeight, Imaging.PixelFormat.Format24bppRgb)
+        bm = New Bitmap(newWidth, newHeight, Imaging.PixelFormat.Format32bppArgb)
         picGame1.Image = bm
         virtlab.bm = bm
         resizeFlag = True

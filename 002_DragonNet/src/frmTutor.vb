@@ -26,7 +26,7 @@ Friend Class frmTutor
 		
 		frmInterface.sendDragon("tutormode " & Val(modMain.settings.getValue("options", "cmbtutor", 4)))
 		
-		Me.Hide()
+		Me.DialogResult = DialogResult.OK
 	End Sub
 	
 	Private Sub cmdHint_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdHint.Click
@@ -79,13 +79,13 @@ Friend Class frmTutor
 		board.bd.clearMoveIndication(True)
 		
 		frmInterface.sendGuide("forward -1")
-		Me.Hide()
+		Me.DialogResult = DialogResult.OK
 	End Sub
 
 	Private Sub frmTutor_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
 		' Closing the window counts as choosing to play on.
-		If (e.CloseReason = CloseReason.UserClosing) Then
+		If e.CloseReason = CloseReason.UserClosing And DialogResult <> DialogResult.OK Then
 			cmdContinue_Click(sender, e)
 		End If
 
