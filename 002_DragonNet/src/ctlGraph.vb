@@ -313,6 +313,9 @@ Public Class ctlGraph
     Event selectNode(ByVal movenumber As Integer)
     Private Sub ctlGraph_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         ' Keeps the close button in the top-right corner, with the top offset scaled by dpiFactor.
+        ' dpiFactor makes a window handle: before the control is placed that handle would be made
+        ' without its parent, and under Mono the graph then never shows.
+        If Not IsHandleCreated Then Exit Sub
         picClose.Location = New Point(Me.ClientRectangle.Right - picClose.Width, 2 * dpiFactor(Me))
     End Sub
     Private Sub picClose_Click(sender As Object, e As EventArgs) Handles picClose.Click

@@ -15,8 +15,9 @@ Partial Friend Class frmTime
         ' give "30/65/20/40/0/0". Box text is not checked, so an empty box leaves an empty field
         ' and a slash inside a box adds a field.
         tstring = t1.Text & "/" & m1.Text & "/" & t2.Text & "/" & m2.Text & "/0/0"
-        ' Hiding keeps the form alive so the caller can still read tstring.
-        Me.Hide()
+        ' Ends ShowDialog (a modal form hidden with Hide leaves its owner disabled under Mono); the
+        ' form stays alive so the caller can still read tstring.
+        Me.DialogResult = DialogResult.OK
     End Sub
 
 
