@@ -139,6 +139,7 @@ Public Class ctlInterface
             frmConnect.Hide()
             frmMain.status(tr("Connected to %1", currentEngine.description))
             frmOptions.commitOptions()
+            If fe.lastSetTime <> "" Then sendGuide(fe.lastSetTime)
             If resendGame Then sendGame()
             resendGame = False
         End If

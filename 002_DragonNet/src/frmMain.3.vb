@@ -89,6 +89,7 @@ Partial Public Class frmMain
         End If
         _status_Panel3.Text = curGame.plGameTree(n, 11)
         CtlPlayerInfo1.forceUpdate()
+        CtlGraph1.render()
     End Sub
 
     ''' <summary>Shows a position (50 characters) on the small help board, a window of its own.</summary>

@@ -133,10 +133,6 @@ Partial Public Class frmMain
         layoutPanels()
     End Sub
 
-    Private Sub game_mainAfterRenderGame() Handles game.mainAfterRenderGame
-        CtlGraph1.render()
-    End Sub
-
     ''' <summary>View > Score graph items in the order of ctlGraph.enScoreGraphMode.</summary>
     Private Function graphModeItems() As ToolStripMenuItem()
         Return {mnuScoreGraphScore, mnuScoreGraphDepth, mnuScoreGraphThinkTime, mnuScoreGraphTimeLeft, mnuEvaluationRate, mnuAllocatedTime}
