@@ -106,14 +106,7 @@ Partial Public Class frmMain
 
     ''' <summary>The same as Game > Analyse mode (mnuGameMode2).</summary>
     Private Sub mnuGameModeAnalyse_Click(sender As Object, e As EventArgs) Handles mnuGameModeAnalyse.Click
-        frmInterface.sendDragon("gamemode 2")
-        For Each m As ToolStripMenuItem In {mnuGameMode0, mnuGameMode1, mnuGameMode2, mnuGameMode3}
-            m.Checked = m Is mnuGameMode2
-        Next
-    End Sub
-
-    Private Sub mnuGameMode2_CheckedChanged(sender As Object, e As EventArgs) Handles mnuGameMode2.CheckedChanged
-        mnuGameModeAnalyse.Checked = mnuGameMode2.Checked
+        setGameMode(2)
     End Sub
 
     ''' <summary>Not modal: its batch start hides it, and under Mono a modal form ended by Hide leaves its owner disabled.</summary>
