@@ -70,7 +70,7 @@ Partial Public Class frmDamExchangeSettings
     End Sub
     Private Sub lblSave_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lblSave.LinkClicked
         Try
-            Process.Start(Piece(lblSave.Text, "\", 1, pieceLen(lblSave.Text, "\") - 1))
+            frmMain.ShellExecute(IntPtr.Zero, "open", Piece(lblSave.Text, "\", 1, pieceLen(lblSave.Text, "\") - 1), "", "", 1)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try

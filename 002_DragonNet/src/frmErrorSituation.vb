@@ -85,7 +85,7 @@ Partial Public Class frmErrorSituation
             My.Computer.FileSystem.WriteAllText(fileName, s, False)
             ' The report is already written before it is opened, so a failure to open it does not
             ' lose the file.
-            System.Diagnostics.Process.Start(fileName)
+            frmMain.ShellExecute(IntPtr.Zero, "open", fileName, "", "", 1)
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
