@@ -142,6 +142,7 @@ Public Class ctlInterface
             If fe.lastSetTime <> "" Then sendGuide(fe.lastSetTime)
             If resendGame Then sendGame()
             resendGame = False
+            frmMain.setGameMode(frmMain.gameMode)
         End If
         readLines()
     End Sub
@@ -175,7 +176,10 @@ Public Class ctlInterface
     Private Sub linkLost()
         closeLink()
         frmMain.status(tr("The connection to the engine is lost"))
-        If frmOptions.chkAutoReconnect.Checked And currentEngine IsNot Nothing Then startEngine(currentEngine, False)
+        If frmOptions.chkAutoReconnect.Checked And currentEngine IsNot Nothing Then
+            resendGame = curGame.plGameTree.listCount > 1
+            startEngine(currentEngine, False)
+        End If
     End Sub
 
     ''' <summary>Hands one message to the part that shows it; its first field names it.</summary>

@@ -20,6 +20,7 @@ Friend Class frmConnect
         End If
         ' F3 runs End, which stops the whole application at once, not just this dialog.
         If e.KeyCode = System.Windows.Forms.Keys.F3 Then
+            frmInterface.Dispose()
             End
         End If
     End Sub

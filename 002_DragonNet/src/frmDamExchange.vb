@@ -91,8 +91,10 @@ Public Class frmDamExchange
 
     Private Sub frmDamExchange_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
         closeLink()
-        ' the options' blunder check and databases again
+        ' the options' blunder check and databases, the level and the game mode again
         sendOptionsToEngine()
+        frmInterface.sendDragon(fe.lastSetTime)
+        frmMain.setGameMode(frmMain.gameMode)
         If frmMain.noInterface Then
             frmMain.noInterface = False
             frmMain.WindowState = FormWindowState.Normal

@@ -4,6 +4,8 @@ Public Class frmDamExchangeConnect
 
     Private Sub cmdClient_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClient.Click
         Me.Hide()
+        ' Mono ends ShowDialog only on a DialogResult, not on Hide.
+        Me.DialogResult = DialogResult.OK
         SaveSetting(My.Application.Info.Title, "damexchange", "serverclient", "client")
         ' -CShort(True) is 1, so checked is stored as "1" and unchecked as "0", matching the test
         ' against 1 in the constructor.
@@ -17,6 +19,7 @@ Public Class frmDamExchangeConnect
         SaveSetting(My.Application.Info.Title, "damexchange", "minimalinterface", CStr(-CShort(chkMinimal.Checked)))
 
         Me.Hide()
+        Me.DialogResult = DialogResult.OK
         ' Waiting always uses port 27531, the same default the connect dialog suggests.
         frmDamExchange.init(frmDamExchange.enMode.waitForConnection, "", 27531)
 

@@ -1,8 +1,8 @@
 Partial Public Class frmErrorSituation
     ''' <summary>
     ''' Only the restart button sets this to True, so it stays False when the user ends the program.
-    ''' Both buttons hide the form rather than close it, so the caller can still read this
-    ''' afterwards.
+    ''' Both buttons end ShowDialog with a DialogResult (under Mono, Hide does not), and the form
+    ''' stays alive, so the caller can still read this afterwards.
     ''' </summary>
     Public okPressed As Boolean
 
@@ -10,11 +10,11 @@ Partial Public Class frmErrorSituation
 
     Private Sub cmdOK_Click(sender As Object, e As EventArgs) Handles cmdOK.Click
         okPressed = True
-        Me.Hide()
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub cmdEnd_Click(sender As Object, e As EventArgs) Handles cmdEnd.Click
-        Me.Hide()
+        Me.DialogResult = DialogResult.Cancel
     End Sub
 
     ''' <summary>

@@ -21,8 +21,12 @@ Partial Public Class frmMain
         mnuSetTime.PerformClick()
     End Sub
 
+    ''' <summary>The game mode checked in the Game menu, given again to a new engine.</summary>
+    Public gameMode As Integer
+
     ''' <summary>Game mode 0 computer vs human, 1 human vs human, 2 analyse, 3 computer vs computer.</summary>
     Public Sub setGameMode(mode As Integer)
+        gameMode = mode
         Dim items() As ToolStripMenuItem = {mnuGameMode0, mnuGameMode1, mnuGameMode2, mnuGameMode3}
         For i As Integer = 0 To 3
             items(i).Checked = (i = mode)

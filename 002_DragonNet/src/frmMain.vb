@@ -288,7 +288,8 @@ Partial Public Class frmMain
     ''' <summary>Opens the options on the given tab; modal when the caller is a dialog itself.</summary>
     Public Sub showOptions(page As Integer, modal As Boolean)
         If page >= 0 And page < frmOptions.SSTab1.TabPages.Count Then frmOptions.SSTab1.SelectedIndex = page
-        If modal Then frmOptions.ShowDialog() Else frmOptions.Show(Me)
+        ' A dialog under it disabled the options too when they were shown before.
+        If modal Then frmOptions.Enabled = True : frmOptions.ShowDialog() Else frmOptions.Show(Me)
     End Sub
 
     ''' <summary>Shows the score graph below the notation.</summary>

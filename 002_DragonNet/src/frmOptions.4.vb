@@ -169,17 +169,26 @@ Partial Friend Class frmOptions
 
     ''' <summary>
     ''' The close is cancelled and the form only hidden, so the instance and its controls stay alive
-    ''' for reopening. The chosen tab is saved on every close.
+    ''' for reopening; shown modal, it closes, which ends ShowDialog and keeps the instance too. The
+    ''' chosen tab is saved on every close.
     ''' </summary>
     Private Sub frmOptions_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim Cancel As Boolean = eventArgs.Cancel
         Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
         settings.setValue("options", "selectedtab", SSTab1.SelectedIndex)
-        Cancel = True
+        Cancel = Not Me.Modal
         Me.Hide()
 
 
         eventArgs.Cancel = Cancel
+    End Sub
+
+    ''' <summary>
+    ''' Under Mono, ShowDialog disables every form shown before, this one too once View > Options
+    ''' showed it; shown, it takes input again.
+    ''' </summary>
+    Private Sub frmOptions_VisibleChanged(sender As Object, e As EventArgs) Handles Me.VisibleChanged
+        If Visible Then Enabled = True
     End Sub
 
     Private Sub lblColor_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles _

@@ -53,8 +53,9 @@ Public Class frmProfile
             l = l & o
         Next o
         SaveSetting(My.Application.Info.Title, "profile", "list", l)
-        ' Hides rather than closes, so this form instance is kept.
-        Me.Hide()
+        ' Ends ShowDialog (a modal form hidden with Hide leaves its owner disabled under Mono); the
+        ' form instance is kept.
+        Me.DialogResult = DialogResult.OK
     End Sub
 
     Private Sub TableLayoutPanel1_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)

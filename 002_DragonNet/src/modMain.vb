@@ -93,10 +93,11 @@ Friend Module modMain
         settings = New clsSettings(GetSetting(My.Application.Info.Title, "profile", "current", "default"))
         language = Val(GetSetting(My.Application.Info.Title, "options", "language", "0"))
         Application.EnableVisualStyles()
-        If language < enLanguage.english Or language > enLanguage.russian Then frmSelectLanguage.ShowDialog()
-        initTrans()
+        ' Before any window: .NET Framework refuses the mode once one was made.
         Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
         AddHandler Application.ThreadException, AddressOf showError
+        If language < enLanguage.english Or language > enLanguage.russian Then frmSelectLanguage.ShowDialog()
+        initTrans()
         Application.Run(frmMain)
     End Sub
 
@@ -107,6 +108,8 @@ Friend Module modMain
     Private Sub showError(sender As Object, e As Threading.ThreadExceptionEventArgs)
         frmErrorSituation.Label1.Text = e.Exception.Message
         frmErrorSituation.ShowDialog()
+        ' The engine ends with the program and frees its port for a restarted one.
+        frmInterface?.Dispose()
         If frmErrorSituation.okPressed Then
             Process.Start(Application.ExecutablePath, String.Join(" ", Environment.GetCommandLineArgs().Skip(1).Select(Function(a) """" & a & """")))
         End If
