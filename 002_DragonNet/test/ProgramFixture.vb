@@ -97,6 +97,43 @@ Public Module ProgramFixture
         Return p
     End Function
 
+    ''' <summary>
+    ''' Answers the next modal window that pick chooses, once it shows, as a user would: act runs on
+    ''' it on the UI thread. Called before the action that opens the window.
+    ''' </summary>
+    Public Sub whenShown(pick As Func(Of Form, Boolean), act As Action(Of Form))
+        ui(Sub()
+               Dim t As New Windows.Forms.Timer With {.Interval = 100}
+               AddHandler t.Tick, Sub()
+                                      Dim f As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(o) o.Modal AndAlso o.Visible AndAlso pick(o))
+                                      If f Is Nothing Then Exit Sub
+                                      t.Stop()
+                                      act(f)
+                                  End Sub
+               t.Start()
+           End Sub)
+    End Sub
+
+    ''' <summary>The controls of the type inside c, at any depth.</summary>
+    Public Function controls(Of T As Control)(c As Control) As IEnumerable(Of T)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(x) If(TypeOf x Is T, {CType(x, T)}, {}).Concat(controls(Of T)(x)))
+    End Function
+
+    ''' <summary>Types the file name into the file dialog (Mono's) and saves.</summary>
+    Public Sub saveAs(file As String)
+        whenShown(Function(f) f.Text = "Save As", Sub(f)
+                                                      controls(Of ComboBox)(f).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                                                      controls(Of Button)(f).First(Function(b) b.Text = "Save").PerformClick()
+                                                  End Sub)
+    End Sub
+
+    ''' <summary>Ends the engine the program talks to and starts a new one on the same port.</summary>
+    Public Sub replaceEngine()
+        send("quit")
+        waitFor(Function() Not frmInterface.connected)
+        startStandIn("-port " & ui(Function() settings.getValue("options", "txtport")))
+    End Sub
+
     ''' <summary>Sends a command to the engine as the program does.</summary>
     Public Sub send(command As String)
         ui(Sub() frmInterface.sendDragon(command))
