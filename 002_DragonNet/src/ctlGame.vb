@@ -129,6 +129,9 @@ Public Class ctlGame
             e.Handled = True
         End If
     End Sub
+    Protected Overrides Function IsInputKey(keyData As Keys) As Boolean
+        Return keyData = Keys.Left Or keyData = Keys.Right Or MyBase.IsInputKey(keyData)
+    End Function
     ''' <summary>
     ''' Replaces the bitmap at the given size and sets resizeFlag, so showGameTree runs the render
     ''' again on the new bitmap. A zero or negative size is ignored.
@@ -1388,6 +1391,7 @@ Public Class ctlGame
     ''' MouseMove jumps to each label passed over.
     ''' </summary>
     Private Sub picGame1_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles picGame1.MouseDown
+        Focus()
         'find the label under the cursor:
         For i = 0 To virtlab.lastVisible
             If e.X >= lblMove(i).Left And e.X < lblMove(i).Left + lblMove(i).Width _

@@ -51,6 +51,19 @@ Public Class PlayTests
     End Sub
 
     <Fact>
+    Public Sub TheArrowKeysNavigateAfterAClickInTheNotation()
+        newGame("32 28 0 0", "18 22 0 0")
+        ui(Sub()
+               Dim g = mainForm.game, flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
+               GetType(Control).GetMethod("OnMouseDown", flags).Invoke(g.picGame1, {New MouseEventArgs(MouseButtons.Left, 1, g.picGame1.Width - 1, g.picGame1.Height - 1, 0)})
+               ' No form is active for SendKeys without a window manager: the key takes the message loop's way.
+               Dim m As Message = Message.Create(g.Handle, &H100, New IntPtr(Keys.Left), IntPtr.Zero)
+               If g.Focused AndAlso Not g.PreProcessMessage(m) Then GetType(Control).GetMethod("WndProc", flags).Invoke(g, {m})
+           End Sub)
+        waitFor(Function() curGame.currentGameTreeNode = 1)
+    End Sub
+
+    <Fact>
     Public Sub DeleteVariantRemovesTheSideLine()
         newGame("32 28 0 0", "18 22 0 0")
         send("forward -1")
