@@ -19,7 +19,7 @@
 ' Front end -> engine (words separated by spaces):
 '   newgame                          new tree at the start position, white to move
 '   move <clsMove string>            the user's move (illegal: ignored, position resent)
-'   jumptonode N                     current node = N
+'   jumptonode N                     current node = N; no answer when there is no node N (e.g. -2)
 '   showsmall N                      answer small|<position of node N>
 '   forward N                        N<0 back |N| plies, N>0 forward N plies along the main line;
 '                                    stops at the ends (-1000 / 1000 = first / last)
@@ -172,8 +172,10 @@ Module Engine
             Case "move"
                 UserMove(rest)
             Case "jumptonode"
-                If tree.Valid(n) Then tree.Current = n
-                SendState()
+                If tree.Valid(n) Then
+                    tree.Current = n
+                    SendState()
+                End If
             Case "showsmall"
                 If tree.Valid(n) Then Send("small|" & tree.Nodes(n).Pos)
             Case "forward"
