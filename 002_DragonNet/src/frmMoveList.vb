@@ -1,6 +1,7 @@
 ''' <summary>
 ''' The moves to choose from (Game > Select move): the legal moves of the board; a double click or
-''' Enter plays the chosen one. computerPlays has the engine make its move now.
+''' Enter plays the chosen one. computerPlays has the engine make its move now when the checked
+''' game mode (Computer vs Human) gives it that move.
 ''' </summary>
 Public Class frmMoveList
     Inherits Form
@@ -17,7 +18,7 @@ Public Class frmMoveList
     End Sub
 
     Public Sub computerPlays()
-        frmInterface.sendDragon("go")
+        If frmMain.mnuGameMode0.Checked Then frmInterface.sendDragon("go")
     End Sub
 
     ''' <summary>Lists the legal moves on the board, e.g. 32-28 or 28x19.</summary>

@@ -64,6 +64,18 @@ Public Class PlayTests
     End Sub
 
     <Fact>
+    Public Sub TheTutorsGameOnInHumanVsHumanLeavesTheMoveToTheHuman()
+        newGame("32 28 0 0", "18 22 0 0", "37 32 0 0")
+        send("tutormode 4")
+        send("move 22 27 0 0")
+        waitFor(Function() DragonNet.My.MyProject.Forms.frmTutor.Visible)
+        ui(Sub() DragonNet.My.MyProject.Forms.frmTutor.cmdContinue.PerformClick())
+        send("ping tutor")
+        waitFor(Function() fe.lastMessageFromEngine = "pong|tutor")
+        Assert.Equal(5, ui(Function() curGame.plGameTree.listCount))
+    End Sub
+
+    <Fact>
     Public Sub DeleteVariantRemovesTheSideLine()
         newGame("32 28 0 0", "18 22 0 0")
         send("forward -1")
