@@ -94,14 +94,17 @@ Partial Public Class frmMain
 #Region "Analyse"
     Private Sub mnuAnalyse_Click(sender As Object, e As EventArgs) Handles mnuAnalyse.Click, toolAnalyseAll.Click
         frmInterface.sendDragon("analyse")
+        toolStop.Enabled = True
     End Sub
 
     Private Sub mnuInfiniteAnalyse_Click(sender As Object, e As EventArgs) Handles mnuInfiniteAnalyse.Click, toolAnalyseInfinite.Click
         frmInterface.sendDragon("analyse infinite")
+        toolStop.Enabled = True
     End Sub
 
     Private Sub mnuRandomPlayout_Click(sender As Object, e As EventArgs) Handles mnuRandomPlayout.Click
         frmInterface.sendDragon("playout")
+        toolStop.Enabled = True
     End Sub
 
     ''' <summary>The same as Game > Analyse mode (mnuGameMode2).</summary>

@@ -83,6 +83,14 @@ Public Class EditAnalysisLevelTests
     End Sub
 
     <Fact>
+    Public Sub InfiniteAnalysesInComputerVsHumanCanBeStopped()
+        startProgram()
+        ui(Sub() mainForm.mnuGameMode0.PerformClick())
+        ui(Sub() mainForm.toolAnalyseInfinite.PerformClick())
+        Assert.True(ui(Function() mainForm.toolStop.Enabled))
+    End Sub
+
+    <Fact>
     Public Sub AnalyseGameFillsTheScoreGraph()
         startProgram()
         send("gamemode 1")
