@@ -176,7 +176,7 @@ Partial Public Class frmMain
         For i As Integer = 0 To 3
             Dim t() As String = Split(games(i), "/")
             items(i).Text = tr("%1 minutes for %2 moves", t(0), t(1))
-            levelCommands(items(i)) = "game " & t(0) & " " & t(1)
+            levelCommands(items(i)) = "game " & Join(t, " ")
         Next
     End Sub
 

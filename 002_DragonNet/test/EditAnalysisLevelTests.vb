@@ -58,7 +58,7 @@ Public Class EditAnalysisLevelTests
                t.Start()
                mainForm.mnuTimeUser.PerformClick()
            End Sub)
-        Assert.Equal("level game 30 65", ui(Function() fe.lastMessageToEngine))
+        Assert.Equal("level game 30 65 20 40 0 0", ui(Function() fe.lastMessageToEngine))
         Assert.Equal({"mnuTimeGame0"}, ui(Function() checkedNames(mainForm.mnuLevel)))
         Assert.Equal("30 minutes for 65 moves", ui(Function() mainForm.mnuTimeGame0.Text))
         Assert.Equal("30/65/20/40/0/0", ui(Function() settings.getValue("level", "game0")))

@@ -28,7 +28,9 @@
 '   maxpv N | usedb N | setoption N V | tutormode N      stored (tutormode >0 = blunder check)
 '   dblimit N                        stored: endgame databases up to N pieces (0 none, 40 all)
 '   gamemode N                       0 computer vs human, 1 human vs human, 2 analyse, 3 computer vs computer
-'   level depth N | level time S | level game MIN MOVES | level unlimited      stored
+'   level depth N | level time S | level game MIN MOVES [MIN MOVES ...] | level unlimited      stored
+'                                    game: MIN minutes for MOVES moves, then the next period (0 0: none);
+'                                    frmTime's 30/65/20/40/0/0 comes as level game 30 65 20 40 0 0
 '   setclock W B                     set the clocks (seconds used, white, black), answer c|...
 '   go                               play the engine's move now
 '   stop                             stop autoplay / analysis
