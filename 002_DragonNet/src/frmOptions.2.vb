@@ -226,15 +226,14 @@ Partial Friend Class frmOptions
         ' Engine options are saved under the section of engineCode as it stands before this click,
         ' because engineCode is only reassigned after the engine comparison below.
         For y = 0 To chkOpt.GetUpperBound(0)
-            If Not chkOpt(y) Is Nothing AndAlso chkOpt(y).Visible Then
-                ' CShort(True) is -1 and CShort(False) is 0, so the stored values are "-1" and
-                ' "0".
-                settings.setValue("options-" & engineCode, "option" & y, CStr(CShort(chkOpt(y).Checked)))
+            If Not chkOpt(y) Is Nothing Then
+                ' Stored as "1" or "0", as addOption reads it back.
+                settings.setValue("options-" & engineCode, "option" & y, If(chkOpt(y).Checked, "1", "0"))
             End If
         Next y
 
         For y = 0 To cmbOpt.GetUpperBound(0)
-            If Not cmbOpt(y) Is Nothing AndAlso cmbOpt(y).Visible Then
+            If Not cmbOpt(y) Is Nothing Then
                 If Not (cmbOpt(y).SelectedItem Is Nothing) Then
                     ' Stores the untranslated text so the saved value does not depend on the
                     ' interface language.

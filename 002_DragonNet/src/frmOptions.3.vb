@@ -323,7 +323,8 @@ Partial Class frmOptions
 
     End Function
     ''' <summary>
-    ''' Option controls are hidden, not removed, and nOpt is reset to 0.
+    ''' Option controls are hidden and their slots emptied (the controls stay in Frame2), so only
+    ''' the options the engine sends again are saved and sent; nOpt is reset to 0.
     ''' </summary>
     Sub clearOptions()
         Dim i As Short
@@ -333,9 +334,11 @@ Partial Class frmOptions
         Next i
         For i = 0 To chkOpt.Count - 1
             If Not chkOpt(i) Is Nothing Then chkOpt(i).Visible = False
+            chkOpt(i) = Nothing
         Next i
         For i = 0 To cmbOpt.Count - 1
             If Not cmbOpt(i) Is Nothing Then cmbOpt(i).Visible = False
+            cmbOpt(i) = Nothing
         Next i
 
         nOpt = 0

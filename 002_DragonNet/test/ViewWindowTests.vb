@@ -31,6 +31,25 @@ Public Class ViewWindowTests
     End Sub
 
     <Fact>
+    Public Sub EngineOptionsSavedOnAnotherTabComeBackAsSaved()
+        startProgram()
+        Dim field = GetType(frmOptions).GetField("chkOpt", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Dim chk = Function(n As Integer) CType(field.GetValue(modMain.frmOptions), Windows.Forms.CheckBox())(n)
+        ' Use_book is flipped and Use_endgame_databases set the other way, so one of them is on.
+        Dim book As Boolean = Not ui(Function() chk(1).Checked)
+        Dim old = ui(Function() chk(2))
+        ui(Sub()
+               mainForm.showOptions(0, False)
+               chk(1).Checked = book
+               chk(2).Checked = Not book
+               modMain.frmOptions.cmdClose.PerformClick()
+           End Sub)
+        send("options")
+        waitFor(Function() chk(2) IsNot Nothing AndAlso chk(2) IsNot old)
+        Assert.Equal({book, Not book}, ui(Function() {chk(1).Checked, chk(2).Checked}))
+    End Sub
+
+    <Fact>
     Public Sub SwitchingTheProfileReadsThatProfilesOptions()
         startProgram()
         SaveSetting(title, "profile", "list", "vwtest")
