@@ -16,6 +16,7 @@ Partial Public Class frmPDNStats
             parser.addLine(l)
         Next
         parser.done()
+        games.RemoveAll(Function(g) g.pdnGameType = "" And Trim(g.pdnMoves) = "")
         Dim results As New SortedDictionary(Of String, Integer)
         Dim players As New SortedDictionary(Of String, Integer)
         For Each g As clsGame In games

@@ -35,6 +35,20 @@ Public Class DebugTests
     End Sub
 
     <Fact>
+    Public Sub PdnStatisticsOfAFileWithoutGamesCountNone()
+        startProgram()
+        Dim file As String = IO.Path.GetTempFileName()
+        Dim text As String = ui(Function()
+                                    Dim f = DragonNet.My.MyProject.Forms.frmPDNStats
+                                    f.showStats(file)
+                                    f.Hide()
+                                    Return f.txtCom.Text
+                                End Function)
+        Assert.Contains("Games: 0", text)
+        Assert.DoesNotContain("?", text)
+    End Sub
+
+    <Fact>
     Public Sub UndoRegistrationRemovesAStoredOneAndStaysUnregistered()
         startProgram()
         Dim title As String = New ApplicationServices.AssemblyInfo(GetType(frmMain).Assembly).Title
