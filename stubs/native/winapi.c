@@ -10,7 +10,8 @@
  * from sched_getaffinity/sysconf, memory from /proc/meminfo (sysinfo as a
  * fallback), the millisecond clock from clock_gettime(CLOCK_MONOTONIC).
  * SendMessageA does nothing and returns 0.  ShellExecute stands in for the
- * Windows shell and its printer: the verb "Print" copies the file into a
+ * Windows shell and its printer; it takes paths as the program gives them
+ * on Windows ('\\' becomes '/').  The verb "Print" copies the file into a
  * spool folder ($DRAGON_PRINT_SPOOL, default $TMPDIR or /tmp); every other
  * verb goes to a plain opener that appends "<ISO time> <verb> <target>" to a
  * log ($DRAGON_OPEN_LOG, default <temp folder>/dragon-opened.txt), because
@@ -357,6 +358,8 @@ EXPORT intptr_t ShellExecute(void *hwnd, const char *operation, const char *file
 
     char path[4096];
     resolve_file(file, directory, path, sizeof path);
+    for (char *p = path; *p; p++)              /* a Windows path: '\\' separates */
+        if (*p == '\\') *p = '/';
 
     if (operation && !strcasecmp(operation, "print"))
         return spool_print(path);
