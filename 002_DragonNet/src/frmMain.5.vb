@@ -94,14 +94,17 @@ Partial Public Class frmMain
 #Region "Analyse"
     Private Sub mnuAnalyse_Click(sender As Object, e As EventArgs) Handles mnuAnalyse.Click, toolAnalyseAll.Click
         frmInterface.sendDragon("analyse")
+        toolStop.Enabled = True
     End Sub
 
     Private Sub mnuInfiniteAnalyse_Click(sender As Object, e As EventArgs) Handles mnuInfiniteAnalyse.Click, toolAnalyseInfinite.Click
         frmInterface.sendDragon("analyse infinite")
+        toolStop.Enabled = True
     End Sub
 
     Private Sub mnuRandomPlayout_Click(sender As Object, e As EventArgs) Handles mnuRandomPlayout.Click
         frmInterface.sendDragon("playout")
+        toolStop.Enabled = True
     End Sub
 
     ''' <summary>The same as Game > Analyse mode (mnuGameMode2).</summary>
@@ -173,7 +176,7 @@ Partial Public Class frmMain
         For i As Integer = 0 To 3
             Dim t() As String = Split(games(i), "/")
             items(i).Text = tr("%1 minutes for %2 moves", t(0), t(1))
-            levelCommands(items(i)) = "game " & t(0) & " " & t(1)
+            levelCommands(items(i)) = "game " & Join(t, " ")
         Next
     End Sub
 

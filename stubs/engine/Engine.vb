@@ -19,7 +19,7 @@
 ' Front end -> engine (words separated by spaces):
 '   newgame                          new tree at the start position, white to move
 '   move <clsMove string>            the user's move (illegal: ignored, position resent)
-'   jumptonode N                     current node = N
+'   jumptonode N                     current node = N; no answer when there is no node N (e.g. -2)
 '   showsmall N                      answer small|<position of node N>
 '   forward N                        N<0 back |N| plies, N>0 forward N plies along the main line;
 '                                    stops at the ends (-1000 / 1000 = first / last)
@@ -28,7 +28,9 @@
 '   maxpv N | usedb N | setoption N V | tutormode N      stored (tutormode >0 = blunder check)
 '   dblimit N                        stored: endgame databases up to N pieces (0 none, 40 all)
 '   gamemode N                       0 computer vs human, 1 human vs human, 2 analyse, 3 computer vs computer
-'   level depth N | level time S | level game MIN MOVES | level unlimited      stored
+'   level depth N | level time S | level game MIN MOVES [MIN MOVES ...] | level unlimited      stored
+'                                    game: MIN minutes for MOVES moves, then the next period (0 0: none);
+'                                    frmTime's 30/65/20/40/0/0 comes as level game 30 65 20 40 0 0
 '   setclock W B                     set the clocks (seconds used, white, black), answer c|...
 '   go                               play the engine's move now
 '   stop                             stop autoplay / analysis
@@ -172,8 +174,10 @@ Module Engine
             Case "move"
                 UserMove(rest)
             Case "jumptonode"
-                If tree.Valid(n) Then tree.Current = n
-                SendState()
+                If tree.Valid(n) Then
+                    tree.Current = n
+                    SendState()
+                End If
             Case "showsmall"
                 If tree.Valid(n) Then Send("small|" & tree.Nodes(n).Pos)
             Case "forward"
