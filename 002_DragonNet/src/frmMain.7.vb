@@ -43,9 +43,8 @@ Partial Public Class frmMain
         frmInterface.sendDragon(Replace(Mid(LCase(sender.Name), 4), "benchmark", "bench"))
     End Sub
 
-    ''' <summary>A registration would be kept in the "registration" section; this program never writes one.</summary>
+    ''' <summary>Keeps the program unregistered and says so.</summary>
     Private Sub mnuUndoRegistration_Click(sender As Object, e As EventArgs) Handles mnuUndoRegistration.Click
-        If GetAllSettings(My.Application.Info.Title, "registration") IsNot Nothing Then DeleteSetting(My.Application.Info.Title, "registration")
         bPaidMode = False
         status(tr("The registration is undone; Dragon runs unregistered"))
     End Sub

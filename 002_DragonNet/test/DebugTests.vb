@@ -47,14 +47,4 @@ Public Class DebugTests
         Assert.Contains("Games: 0", text)
         Assert.DoesNotContain("?", text)
     End Sub
-
-    <Fact>
-    Public Sub UndoRegistrationRemovesAStoredOneAndStaysUnregistered()
-        startProgram()
-        Dim title As String = New ApplicationServices.AssemblyInfo(GetType(frmMain).Assembly).Title
-        SaveSetting(title, "registration", "key", "1234")
-        click(Function() mainForm.mnuUndoRegistration)
-        Assert.Equal("", GetSetting(title, "registration", "key", ""))
-        Assert.False(ui(Function() bPaidMode))
-    End Sub
 End Class

@@ -103,4 +103,54 @@ Public Class FileTests
         Assert.Equal("Cees", games(1).pdnWhite)
         Assert.False(ui(Function() DragonNet.My.MyProject.Forms.frmAnalyseGame.Visible))
     End Sub
+
+    ''' <summary>A game of one move, 32-28, in human vs human mode.</summary>
+    Private Sub oneMove()
+        startProgram()
+        ui(Sub() mainForm.mnuGameMode1.PerformClick())
+        send("newgame")
+        send("move 32 28 0 0")
+        waitFor(Function() curGame.plGameTree.listCount = 2)
+        ui(Sub() mainForm.mnuGameMode0.PerformClick())
+    End Sub
+
+    <Fact>
+    Public Sub NewGameAfterAMoveGivesAnEmptyNotationAndTheStartPosition()
+        oneMove()
+        ui(Sub() mainForm.toolNewGame.PerformClick())
+        waitFor(Function() curGame.plGameTree.listCount = 1 AndAlso board.position = "bbbbbbbbbbbbbbbbbbbbeeeeeeeeeewwwwwwwwwwwwwwwwwwww")
+    End Sub
+
+    <Fact>
+    Public Sub SavePositionWritesThePositionAsFen()
+        oneMove()
+        Dim f As String = IO.Path.GetTempFileName() & ".pdn"
+        saveAs(f)
+        ui(Sub() mainForm.mnuSaveBoard.PerformClick())
+        Assert.Contains("[Fen ""B:W28,31,33,", IO.File.ReadAllText(f))
+    End Sub
+
+    <Fact>
+    Public Sub PrintGamePutsTheGameIntoThePrintFolder()
+        oneMove()
+        Dim spool As String = IO.Directory.CreateDirectory(IO.Path.GetTempFileName() & ".spool").FullName
+        Environment.SetEnvironmentVariable("DRAGON_PRINT_SPOOL", spool)
+        ui(Sub() mainForm.mnuPrintGame.PerformClick())
+        Assert.Contains("32-28", IO.File.ReadAllText(IO.Directory.GetFiles(spool, "*.htm").Single()))
+    End Sub
+
+    ''' <summary>The window is kept open after its closing handlers, so the other tests go on.</summary>
+    <Fact>
+    Public Sub ExitKeepsTheGameInTheRescueFile()
+        oneMove()
+        Dim rescue As String = ui(Function() mainForm.game.resqueFile())
+        IO.File.Delete(rescue)
+        Dim keepOpen As Windows.Forms.FormClosingEventHandler = Sub(s, e) e.Cancel = True
+        ui(Sub()
+               AddHandler mainForm.FormClosing, keepOpen
+               mainForm.mnuExit.PerformClick()
+               RemoveHandler mainForm.FormClosing, keepOpen
+           End Sub)
+        Assert.Contains("32-28", IO.File.ReadAllText(rescue))
+    End Sub
 End Class

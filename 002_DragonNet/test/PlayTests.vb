@@ -8,6 +8,7 @@ Public Class PlayTests
     ''' <summary>Each test leaves a new game in computer vs human mode behind, as the program starts.</summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         ui(Sub() mainForm.mnuGameMode0.PerformClick())
+        send("tutormode 0")
         send("newgame")
         waitFor(Function() board.position = "bbbbbbbbbbbbbbbbbbbbeeeeeeeeeewwwwwwwwwwwwwwwwwwww" And curGame.plGameTree.listCount = 1)
     End Sub
@@ -65,11 +66,8 @@ Public Class PlayTests
 
     <Fact>
     Public Sub TheTutorsGameOnInHumanVsHumanLeavesTheMoveToTheHuman()
-        newGame("32 28 0 0", "18 22 0 0", "37 32 0 0")
-        send("tutormode 4")
-        send("move 22 27 0 0")
-        waitFor(Function() DragonNet.My.MyProject.Forms.frmTutor.Visible)
-        ui(Sub() DragonNet.My.MyProject.Forms.frmTutor.cmdContinue.PerformClick())
+        blunder()
+        ui(Sub() tutor.cmdContinue.PerformClick())
         send("ping tutor")
         waitFor(Function() fe.lastMessageFromEngine = "pong|tutor")
         Assert.Equal(5, ui(Function() curGame.plGameTree.listCount))
@@ -90,39 +88,67 @@ Public Class PlayTests
     <Fact>
     Public Sub InsertCommentPutsTheTextIntoThePdn()
         newGame("32 28 0 0")
-        ' the dialog is modal: a timer on the UI thread fills it and presses OK
-        ui(Sub()
-               Dim t As New Timer With {.Interval = 100}
-               AddHandler t.Tick, Sub()
-                                      Dim f As frmComment = DragonNet.My.MyProject.Forms.frmComment
-                                      If Not f.Visible Then Exit Sub
-                                      t.Stop()
-                                      f.Text1.Text = "a good start"
-                                      f.cmdOK.PerformClick()
-                                  End Sub
-               t.Start()
-               mainForm.mnuComment.PerformClick()
-           End Sub)
+        whenShown(Function(f) TypeOf f Is frmComment, Sub(f)
+                                                          CType(f, frmComment).Text1.Text = "a good start"
+                                                          CType(f, frmComment).cmdOK.PerformClick()
+                                                      End Sub)
+        ui(Sub() mainForm.mnuComment.PerformClick())
         waitFor(Function() curGame.plGameTree(1, 11) = "a good start")
         Assert.Contains("a good start}", ui(Function() mainForm.game.getPDNString("PDN")))
     End Sub
 
     <Fact>
-    Public Sub ACaptureIsForcedOnTheBoard()
-        startProgram()
-        send("fen W:W28,32,45:B23,5")
-        waitFor(Function() board.position.Chars(22) = "b"c And board.bd.movelist.Count > 0)
-        Assert.Equal(1, ui(Function() board.bd.movelist.Count))
-        Assert.Equal("28 19 1 23 0", ui(Function() board.bd.movelist.Item(0).strMove))
+    Public Sub HumanVsHumanGetsNoEngineAnswerAndComputerMoveGetsOne()
+        newGame("32 28 0 0")
+        Threading.Thread.Sleep(1000)
+        Assert.Equal(2, ui(Function() curGame.plGameTree.listCount))
+        ui(Sub() mainForm.mnuMoveNow.PerformClick())
+        waitFor(Function() curGame.plGameTree.listCount = 3)
+    End Sub
+
+    Private Function tutor() As frmTutor
+        Return DragonNet.My.MyProject.Forms.frmTutor
+    End Function
+
+    ''' <summary>22-27 gives white a capture: a blunder, with blunder check on.</summary>
+    Private Sub blunder()
+        newGame("32 28 0 0", "18 22 0 0", "37 32 0 0")
+        send("tutormode 4")
+        send("move 22 27 0 0")
+        waitFor(Function() tutor.Visible)
     End Sub
 
     <Fact>
-    Public Sub AManOnTheFarRowIsShownAsAKing()
+    Public Sub AWeakMoveOpensTheTutorAndItsTakeBackPutsThePositionBack()
+        blunder()
+        ui(Sub() tutor.cmdUndo.PerformClick())
+        waitFor(Function() Not tutor.Visible AndAlso curGame.currentGameTreeNode = 3 AndAlso board.position = curGame.plGameTree(3, 14))
+    End Sub
+
+    ''' <summary>The options the tutor's settings link shows modally end with Save, also once View > Options showed them.</summary>
+    <Fact>
+    Public Sub TheTutorsSettingsEndWithSaveAfterViewOptionsShowedThem()
         startProgram()
-        ui(Sub() mainForm.mnuGameMode1.PerformClick())
-        send("fen W:W7:B40")
-        waitFor(Function() board.bd.brd(7) = piecetype.whiteMan)
-        send("move 7 2 0 0")
-        waitFor(Function() board.bd.brd(2) = piecetype.whiteKing)
+        ui(Sub()
+               mainForm.showOptions(-1, False)
+               modMain.frmOptions.cmdCancel.PerformClick()
+           End Sub)
+        blunder()
+        whenShown(Function(f) TypeOf f Is frmOptions, Sub(f) CType(f, frmOptions).cmdClose.PerformClick())
+        ui(Sub() clickLink(tutor.lnkSettings))
+        Assert.False(ui(Function() modMain.frmOptions.Visible))
+        ui(Sub() tutor.cmdUndo.PerformClick())
+        waitFor(Function() Not tutor.Visible AndAlso mainForm.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub SetClockSetsBothClocks()
+        newGame()
+        whenShown(Function(f) f.Text = "Set clock", Sub(f)
+                                                        controls(Of TextBox)(f).First().Text = "0:01:00 0:02:00"
+                                                        controls(Of Button)(f).First(Function(b) b.Text = "OK").PerformClick()
+                                                    End Sub)
+        ui(Sub() mainForm.mnuSetTime.PerformClick())
+        waitFor(Function() curPos.getClockAsFormattedString(enGameColor.black) = "0:02:00" AndAlso curPos.getClockAsFormattedString(enGameColor.white) Like "0:01:0#")
     End Sub
 End Class

@@ -23,6 +23,12 @@ Public Module ProgramFixture
         uiForm.Invoke(a)
     End Sub
 
+    ''' <summary>Starts code on the UI thread without waiting for it, e.g. a click that opens a modal window.</summary>
+    Public Sub uiAsync(a As Action)
+        startUi()
+        uiForm.BeginInvoke(a)
+    End Sub
+
     Private Sub startUi()
         If uiForm IsNot Nothing Then Return
         Dim ready As New ManualResetEvent(False)
@@ -118,6 +124,12 @@ Public Module ProgramFixture
     Public Function controls(Of T As Control)(c As Control) As IEnumerable(Of T)
         Return c.Controls.Cast(Of Control).SelectMany(Function(x) If(TypeOf x Is T, {CType(x, T)}, {}).Concat(controls(Of T)(x)))
     End Function
+
+    ''' <summary>Clicks the link as the user does.</summary>
+    Public Sub clickLink(link As LinkLabel)
+        GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Invoke(link, {New LinkLabelLinkClickedEventArgs(link.Links(0))})
+    End Sub
 
     ''' <summary>Types the file name into the file dialog (Mono's) and saves.</summary>
     Public Sub saveAs(file As String)

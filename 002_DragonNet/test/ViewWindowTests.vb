@@ -1,3 +1,4 @@
+Imports System.Windows.Forms
 Imports System.Drawing
 
 ''' <summary>The options, profiles, language and Window menu as the main window joins them.</summary>
@@ -76,24 +77,64 @@ Public Class ViewWindowTests
     End Sub
 
     <Fact>
-    Public Sub WithDutchSavedTrGivesTheDutchMenuTextAndEnglishForAMissingText()
+    Public Sub ALanguageChosenInTheOptionsIsSavedAndTheMenusReadItAfterInitTrans()
         startProgram()
-        Dim saved As String = GetSetting(title, "options", "language", "1")
         Try
+            whenShown(Function(f) f.GetType().Name = "MessageBoxForm", Sub(f) controls(Of Button)(f).First().PerformClick())
             ui(Sub()
-                   Dim o As New ctlOptions
-                   o.loadSettings()
-                   o.cmbLanguage.SelectedIndex = 1
-                   o.Dispose()
-                   language = Val(GetSetting(title, "options", "language", "0"))
-                   Assert.Equal(enLanguage.dutch, language)
-                   Assert.Equal("Beel&d", tr("&View"))
-                   Assert.Equal("Measure framerate", tr("Measure framerate"))
+                   mainForm.showOptions(0, False)
+                   modMain.frmOptions.cmbLanguage.SelectedIndex = 1
+                   modMain.frmOptions.cmdClose.PerformClick()
                End Sub)
+            Assert.Equal("2", GetSetting(title, "options", "language"))
+            ' As the next start reads it; initTrans has loaded every language's texts.
+            ui(Sub() language = Val(GetSetting(title, "options", "language", "0")))
+            Assert.Equal("Beel&d", ui(Function() tr(mainForm.mnuView.Text)))
         Finally
-            ui(Sub() language = enLanguage.english)
-            SaveSetting(title, "options", "language", saved)
+            ui(Sub()
+                   language = enLanguage.english
+                   modMain.frmOptions.cmbLanguage.SelectedIndex = 0
+               End Sub)
+            SaveSetting(title, "options", "language", "1")
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub EditProfileAddsAProfileThatTheToolbarListShows()
+        startProgram()
+        Try
+            whenShown(Function(f) TypeOf f Is frmProfile, Sub(f)
+                                                              CType(f, frmProfile).txtAdd.Text = "club"
+                                                              CType(f, frmProfile).cmdAdd.PerformClick()
+                                                              CType(f, frmProfile).cmdSave.PerformClick()
+                                                          End Sub)
+            uiAsync(Sub() mainForm.toolEditProfile.PerformClick())
+            waitFor(Function() mainForm.Enabled AndAlso mainForm.toolProfile.Items.Contains("club"))
+        Finally
+            DeleteSetting(title, "profile")
+            ui(Sub() mainForm.fillProfiles())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ReverseBoardTurnsTheBoardAndChecksTheItem()
+        startProgram()
+        ui(Sub() mainForm.mnuReverse.PerformClick())
+        Try
+            Assert.True(ui(Function() mainForm.mnuReverse.Checked And board.bd.getLocationCenter(1).Y > board.bd.getLocationCenter(50).Y))
+        Finally
+            ui(Sub() mainForm.mnuReverse.PerformClick())
+        End Try
+        Assert.False(ui(Function() mainForm.mnuReverse.Checked Or board.bd.getLocationCenter(1).Y > board.bd.getLocationCenter(50).Y))
+    End Sub
+
+    <Fact>
+    Public Sub HelpOpensTheHelpPage()
+        startProgram()
+        Dim log As String = IO.Path.GetTempFileName()
+        Environment.SetEnvironmentVariable("DRAGON_OPEN_LOG", log)
+        ui(Sub() mainForm.mnuHelp.PerformClick())
+        Assert.EndsWith("/help.html", IO.File.ReadAllText(log).Trim())
     End Sub
 
     <Fact>
