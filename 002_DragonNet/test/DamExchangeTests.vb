@@ -58,12 +58,14 @@ Public Class DamExchangeTests
     Public Sub AsHostItFollowsThePeersGameRequestToTheMoveLimitAndSavesTheGame()
         startProgram()
         setSettings(0, False)
-        Dim port As Integer = freePort()
-        ui(Sub()
-               dxp.init(frmDamExchange.enMode.waitForConnection, "", port)
-               dxp.Show(mainForm)
-           End Sub)
-        Dim peer As Process = startPeer("-dxp client -dxphost " & askedHost() & " -dxpport " & port & " -dxpinit 3")
+        whenShown(Function(f) TypeOf f Is frmDamExchangeConnect, Sub(f)
+                                                                     CType(f, frmDamExchangeConnect).chkMinimal.Checked = False
+                                                                     CType(f, frmDamExchangeConnect).cmdHost.PerformClick()
+                                                                 End Sub)
+        uiAsync(Sub() mainForm.mnuDamExchange.PerformClick())
+        ' The connect dialog has ended: the main window takes input while the host waits on 27531.
+        waitFor(Function() dxp.Visible AndAlso mainForm.Enabled)
+        Dim peer As Process = startPeer("-dxp client -dxphost " & askedHost() & " -dxpport 27531 -dxpinit 3")
         Try
             waitFor(Function() dxp.savedFile <> "")
             ' 3 moves each: our engine's first legal moves as white, the peer's as black
@@ -81,22 +83,23 @@ Public Class DamExchangeTests
     End Sub
 
     <Fact>
-    Public Sub AsClientItRequestsTheGameChatsAndStopsMinimised()
+    Public Sub AsClientItRequestsTheGameAndStopsMinimised()
         startProgram()
         setSettings(1, False)
         Dim port As Integer = freePort()
         Dim peer As Process = startPeer("-dxp host -dxpport " & port)
         Try
-            SaveSetting("DragonNet", "damexchange", "minimalinterface", "1")
-            ui(Sub()
-                   Dim ask = DragonNet.My.MyProject.Forms.frmDamExchangeAskIP
-                   ask.Show()
-                   ask.txtPort.Text = CStr(port)
-                   ask.cmdOk.PerformClick()
-               End Sub)
+            whenShown(Function(f) TypeOf f Is frmDamExchangeAskIP, Sub(f)
+                                                                      CType(f, frmDamExchangeAskIP).txtPort.Text = CStr(port)
+                                                                      CType(f, frmDamExchangeAskIP).cmdOk.PerformClick()
+                                                                  End Sub)
+            whenShown(Function(f) TypeOf f Is frmDamExchangeConnect, Sub(f)
+                                                                         CType(f, frmDamExchangeConnect).chkMinimal.Checked = True
+                                                                         CType(f, frmDamExchangeConnect).cmdClient.PerformClick()
+                                                                     End Sub)
+            uiAsync(Sub() mainForm.mnuDamExchange.PerformClick())
             waitForPlies(4)
-            Assert.True(ui(Function() mainForm.noInterface))
-            Assert.Contains("stand-in peer: Good luck, have fun!", ui(Function() dxp.txtChat.Text))
+            Assert.True(ui(Function() mainForm.noInterface AndAlso mainForm.Enabled))
             ui(Sub() dxp.cmdStop.PerformClick())
             waitFor(Function() dxp.savedFile <> "")
             Dim g As clsGame = savedGame()

@@ -42,22 +42,15 @@ Public Class EditAnalysisLevelTests
         Assert.Equal("mnuTime5", ui(Function() settings.getValue("level", "item")))
     End Sub
 
-    ''' <summary>The modal frmTime is answered by a timer, as the user would click OK.</summary>
     <Fact>
     Public Sub TheTimeSettingsBecomeTheFirstGameLevel()
         startProgram()
-        ui(Sub()
-               Dim f = DragonNet.My.MyProject.Forms.frmTime
-               Dim t As New Timer With {.Interval = 100}
-               AddHandler t.Tick, Sub()
-                                      If Not f.Visible Then Exit Sub
-                                      t.Stop()
-                                      f.t1.Text = "30" : f.m1.Text = "65" : f.t2.Text = "20" : f.m2.Text = "40"
-                                      f.cmdOK.PerformClick()
-                                  End Sub
-               t.Start()
-               mainForm.mnuTimeUser.PerformClick()
-           End Sub)
+        whenShown(Function(f) TypeOf f Is frmTime, Sub(o)
+                                                       Dim f As frmTime = CType(o, frmTime)
+                                                       f.t1.Text = "30" : f.m1.Text = "65" : f.t2.Text = "20" : f.m2.Text = "40"
+                                                       f.cmdOK.PerformClick()
+                                                   End Sub)
+        ui(Sub() mainForm.mnuTimeUser.PerformClick())
         Assert.Equal("level game 30 65 20 40 0 0", ui(Function() fe.lastMessageToEngine))
         Assert.Equal({"mnuTimeGame0"}, ui(Function() checkedNames(mainForm.mnuLevel)))
         Assert.Equal("30 minutes for 65 moves", ui(Function() mainForm.mnuTimeGame0.Text))
