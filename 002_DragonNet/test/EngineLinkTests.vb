@@ -33,11 +33,7 @@ Public Class EngineLinkTests
     ''' <summary>Human vs Human stays the engine's mode after the reboot: a move gets no answer.</summary>
     <Fact>
     Public Sub RebootEngineGivesTheNewEngineTheGameAndTheGameMode()
-        startProgram()
-        ui(Sub() mainForm.mnuGameMode1.PerformClick())
-        send("newgame")
-        send("move 32 28 0 0")
-        waitFor(Function() curGame.plGameTree.listCount = 2)
+        humanGame("32 28 0 0")
         replaceEngine()
         ui(Sub() mainForm.mnuRebootEngine.PerformClick())
         waitFor(Function() frmInterface.connected)
@@ -51,11 +47,7 @@ Public Class EngineLinkTests
     ''' <summary>The move after the reconnect is legal only in the game the new engine was given.</summary>
     <Fact>
     Public Sub ALostEngineIsReconnectedWithTheGame()
-        startProgram()
-        ui(Sub() mainForm.mnuGameMode1.PerformClick())
-        send("newgame")
-        send("move 32 28 0 0")
-        waitFor(Function() curGame.plGameTree.listCount = 2)
+        humanGame("32 28 0 0")
         ui(Sub() modMain.frmOptions.chkAutoReconnect.Checked = True)
         Try
             replaceEngine()
@@ -70,11 +62,7 @@ Public Class EngineLinkTests
 
     <Fact>
     Public Sub TheErrorReportHoldsTheGameAndTheEngineTraffic()
-        startProgram()
-        ui(Sub() mainForm.mnuGameMode1.PerformClick())
-        send("newgame")
-        send("move 32 28 0 0")
-        waitFor(Function() curGame.plGameTree.listCount = 2)
+        humanGame("32 28 0 0")
         Dim file As String = IO.Path.GetTempFileName() & ".txt"
         saveAs(file)
         whenShown(Function(f) TypeOf f Is frmErrorSituation, Sub(f)

@@ -104,13 +104,9 @@ Public Class FileTests
         Assert.False(ui(Function() DragonNet.My.MyProject.Forms.frmAnalyseGame.Visible))
     End Sub
 
-    ''' <summary>A game of one move, 32-28, in human vs human mode.</summary>
+    ''' <summary>A game of one move, 32-28, in computer vs human mode as the program starts.</summary>
     Private Sub oneMove()
-        startProgram()
-        ui(Sub() mainForm.mnuGameMode1.PerformClick())
-        send("newgame")
-        send("move 32 28 0 0")
-        waitFor(Function() curGame.plGameTree.listCount = 2)
+        humanGame("32 28 0 0")
         ui(Sub() mainForm.mnuGameMode0.PerformClick())
     End Sub
 

@@ -13,20 +13,9 @@ Public Class PlayTests
         waitFor(Function() board.position = "bbbbbbbbbbbbbbbbbbbbeeeeeeeeeewwwwwwwwwwwwwwwwwwww" And curGame.plGameTree.listCount = 1)
     End Sub
 
-    ''' <summary>A new game in human vs human mode, then the given moves (clsMove strings).</summary>
-    Private Sub newGame(ParamArray moves() As String)
-        startProgram()
-        ui(Sub() mainForm.mnuGameMode1.PerformClick())
-        send("newgame")
-        For Each m In moves
-            send("move " & m)
-        Next
-        waitFor(Function() curGame.plGameTree.listCount = moves.Length + 1 And curGame.currentGameTreeNode = moves.Length)
-    End Sub
-
     <Fact>
     Public Sub AClickOnTheBoardPlaysTheMoveIntoTheNotation()
-        newGame()
+        humanGame()
         waitFor(Function() board.bd.movelist.Count = 9)
         ' field 26 is the end of one move only (31-26): a click there plays it
         ui(Sub()
@@ -40,7 +29,7 @@ Public Class PlayTests
 
     <Fact>
     Public Sub BackRedoFirstAndLastMoveMoveTheCurrentNode()
-        newGame("32 28 0 0", "18 22 0 0")
+        humanGame("32 28 0 0", "18 22 0 0")
         ui(Sub() mainForm.mnuBack.PerformClick())
         waitFor(Function() curGame.currentGameTreeNode = 1)
         ui(Sub() mainForm.mnuForward.PerformClick())
@@ -53,7 +42,7 @@ Public Class PlayTests
 
     <Fact>
     Public Sub TheArrowKeysNavigateAfterAClickInTheNotation()
-        newGame("32 28 0 0", "18 22 0 0")
+        humanGame("32 28 0 0", "18 22 0 0")
         ui(Sub()
                Dim g = mainForm.game, flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance
                GetType(Control).GetMethod("OnMouseDown", flags).Invoke(g.picGame1, {New MouseEventArgs(MouseButtons.Left, 1, g.picGame1.Width - 1, g.picGame1.Height - 1, 0)})
@@ -75,7 +64,7 @@ Public Class PlayTests
 
     <Fact>
     Public Sub DeleteVariantRemovesTheSideLine()
-        newGame("32 28 0 0", "18 22 0 0")
+        humanGame("32 28 0 0", "18 22 0 0")
         send("forward -1")
         send("move 16 21 0 0")
         waitFor(Function() curGame.plGameTree.listCount = 4 And curGame.currentGameTreeNode = 3)
@@ -87,7 +76,7 @@ Public Class PlayTests
 
     <Fact>
     Public Sub InsertCommentPutsTheTextIntoThePdn()
-        newGame("32 28 0 0")
+        humanGame("32 28 0 0")
         whenShown(Function(f) TypeOf f Is frmComment, Sub(f)
                                                           CType(f, frmComment).Text1.Text = "a good start"
                                                           CType(f, frmComment).cmdOK.PerformClick()
@@ -99,7 +88,7 @@ Public Class PlayTests
 
     <Fact>
     Public Sub HumanVsHumanGetsNoEngineAnswerAndComputerMoveGetsOne()
-        newGame("32 28 0 0")
+        humanGame("32 28 0 0")
         Threading.Thread.Sleep(1000)
         Assert.Equal(2, ui(Function() curGame.plGameTree.listCount))
         ui(Sub() mainForm.mnuMoveNow.PerformClick())
@@ -112,7 +101,7 @@ Public Class PlayTests
 
     ''' <summary>22-27 gives white a capture: a blunder, with blunder check on.</summary>
     Private Sub blunder()
-        newGame("32 28 0 0", "18 22 0 0", "37 32 0 0")
+        humanGame("32 28 0 0", "18 22 0 0", "37 32 0 0")
         send("tutormode 4")
         send("move 22 27 0 0")
         waitFor(Function() tutor.Visible)
@@ -143,7 +132,7 @@ Public Class PlayTests
 
     <Fact>
     Public Sub SetClockSetsBothClocks()
-        newGame()
+        humanGame()
         whenShown(Function(f) f.Text = "Set clock", Sub(f)
                                                         controls(Of TextBox)(f).First().Text = "0:01:00 0:02:00"
                                                         controls(Of Button)(f).First(Function(b) b.Text = "OK").PerformClick()

@@ -146,6 +146,17 @@ Public Module ProgramFixture
         startStandIn("-port " & ui(Function() settings.getValue("options", "txtport")))
     End Sub
 
+    ''' <summary>A new game in human vs human mode, then the given moves (clsMove strings).</summary>
+    Public Sub humanGame(ParamArray moves() As String)
+        startProgram()
+        ui(Sub() mainForm.mnuGameMode1.PerformClick())
+        send("newgame")
+        For Each m In moves
+            send("move " & m)
+        Next
+        waitFor(Function() curGame.plGameTree.listCount = moves.Length + 1 And curGame.currentGameTreeNode = moves.Length)
+    End Sub
+
     ''' <summary>Sends a command to the engine as the program does.</summary>
     Public Sub send(command As String)
         ui(Sub() frmInterface.sendDragon(command))
