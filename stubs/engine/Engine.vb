@@ -37,6 +37,7 @@
 '   analyse | analyse infinite | playout      pv lines for the legal moves
 '   anagame W B TIME THRESHOLD BATCH score 0, depth 1 on the main line, send x|..., then anadone|BATCH
 '   pdn <move text>                  replace the game from the root position by the PDN move text
+'                                    ({[%clk h:mm:ss]} in a comment is the move's clock, not comment text)
 '   fen <FEN>                        new game from e.g. W:W31,32,K45:B1,2,K3 (first letter = side to move)
 '   setup <50-char position> <colour>  new game from that position
 '   delvariant N                     delete node N (N>0) and its subtree; current moves to its parent if inside
@@ -398,6 +399,11 @@ Module Engine
                 If j < 0 Then j = text.Length
                 Dim c = Clean(text.Substring(i + 1, j - i - 1)).Trim()
                 Dim nd = tree.Nodes(last)
+                Dim clk = RegularExpressions.Regex.Match(c, "\[%clk (\d+):(\d+):(\d+)\]")
+                If clk.Success Then
+                    nd.Clock = CInt(clk.Groups(1).Value) * 3600 + CInt(clk.Groups(2).Value) * 60 + CInt(clk.Groups(3).Value)
+                    c = c.Replace(clk.Value, "").Trim()
+                End If
                 nd.Comment = (nd.Comment & " " & c).Trim()
                 i = j + 1
             ElseIf ch = "["c Then
