@@ -18,7 +18,7 @@ Public Class frmMoveList
     End Sub
 
     Public Sub computerPlays()
-        If frmMain.mnuGameMode0.Checked Then frmInterface.sendDragon("go")
+        If frmMain.gameMode = 0 Then frmInterface.sendDragon("go")
     End Sub
 
     ''' <summary>Lists the legal moves on the board, e.g. 32-28 or 28x19.</summary>

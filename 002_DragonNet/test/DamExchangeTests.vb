@@ -54,15 +54,21 @@ Public Class DamExchangeTests
            End Sub)
     End Sub
 
+    ''' <summary>Window > DamExchange, then the connect dialog's host or client button, with or without the minimal interface.</summary>
+    Private Sub openDamExchange(minimal As Boolean, host As Boolean)
+        whenShown(Function(f) TypeOf f Is frmDamExchangeConnect, Sub(f)
+                                                                     Dim c As frmDamExchangeConnect = CType(f, frmDamExchangeConnect)
+                                                                     c.chkMinimal.Checked = minimal
+                                                                     If host Then c.cmdHost.PerformClick() Else c.cmdClient.PerformClick()
+                                                                 End Sub)
+        uiAsync(Sub() mainForm.mnuDamExchange.PerformClick())
+    End Sub
+
     <Fact>
     Public Sub AsHostItFollowsThePeersGameRequestToTheMoveLimitAndSavesTheGame()
         startProgram()
         setSettings(0, False)
-        whenShown(Function(f) TypeOf f Is frmDamExchangeConnect, Sub(f)
-                                                                     CType(f, frmDamExchangeConnect).chkMinimal.Checked = False
-                                                                     CType(f, frmDamExchangeConnect).cmdHost.PerformClick()
-                                                                 End Sub)
-        uiAsync(Sub() mainForm.mnuDamExchange.PerformClick())
+        openDamExchange(False, True)
         ' The connect dialog has ended: the main window takes input while the host waits on 27531.
         waitFor(Function() dxp.Visible AndAlso mainForm.Enabled)
         Dim peer As Process = startPeer("-dxp client -dxphost " & askedHost() & " -dxpport 27531 -dxpinit 3")
@@ -93,11 +99,7 @@ Public Class DamExchangeTests
                                                                       CType(f, frmDamExchangeAskIP).txtPort.Text = CStr(port)
                                                                       CType(f, frmDamExchangeAskIP).cmdOk.PerformClick()
                                                                   End Sub)
-            whenShown(Function(f) TypeOf f Is frmDamExchangeConnect, Sub(f)
-                                                                         CType(f, frmDamExchangeConnect).chkMinimal.Checked = True
-                                                                         CType(f, frmDamExchangeConnect).cmdClient.PerformClick()
-                                                                     End Sub)
-            uiAsync(Sub() mainForm.mnuDamExchange.PerformClick())
+            openDamExchange(True, False)
             waitForPlies(4)
             Assert.True(ui(Function() mainForm.noInterface AndAlso mainForm.Enabled))
             ui(Sub() dxp.cmdStop.PerformClick())
