@@ -333,10 +333,14 @@ namespace cSharpDragon
 
             DrawToBitmap(bitmap1, innerBoard);
 
+            bool saved = true;
             if (strFileType == "png") { bitmapBoard.Save(filename, ImageFormat.Png); }
             else if (strFileType == "jpg") { bitmapBoard.Save(filename, ImageFormat.Jpeg); }
+            else saved = false;
+            bitmap1.Dispose();
+            bitmapBoard.Dispose();
 
-            return true;
+            return saved;
         }
 
         public void removeHL()
@@ -398,13 +402,13 @@ namespace cSharpDragon
         /// <summary>
         /// Maps a pixel to a field number from 1 to 50, or -1 for light squares and points outside
         /// the board. It depends on fieldsize from the last paint; before the first paint fieldsize
-        /// is zero and the division throws. Integer division truncates toward zero, so points less
-        /// than one field left of or above the board still count as column or row 0.
+        /// is zero and the division throws. The division rounds down, so points left of or above
+        /// the board give a negative column or row.
         /// </summary>
         int getFieldNr(Point location)
         {
-            int xra = (location.X - innerBoard.Left) / fieldsize.X;
-            int yra = (location.Y - innerBoard.Top) / fieldsize.Y;
+            int xra = (int)Math.Floor((double)(location.X - innerBoard.Left) / fieldsize.X);
+            int yra = (int)Math.Floor((double)(location.Y - innerBoard.Top) / fieldsize.Y);
             int fieldNr;
             if (xra < 0 || xra > 9) return -1;
             if (yra < 0 || yra > 9) return -1;
@@ -434,12 +438,12 @@ namespace cSharpDragon
         /// <summary>
         /// This is the inverse of getFieldNr and returns the top-left pixel of the field. Example:
         /// field 1 is row 0, column 1; field 6 is row 1, column 0; field 50 is row 9, column 8.
-        /// Here the numbering is mirrored only for angles strictly between 90 and 270.
+        /// The numbering is mirrored for the same angles as there.
         /// </summary>
         Point getLocation(int fieldNr)
         {
             int x, y;
-            if ((visuals.viewAngle > 90) && (visuals.viewAngle < 270))
+            if (!((visuals.viewAngle > -90) && (visuals.viewAngle < 90)))
             {
                 fieldNr = 51 - fieldNr;
             }
@@ -515,9 +519,12 @@ namespace cSharpDragon
 
         public void forcePaint()
         {
-            Graphics t = System.Drawing.Graphics.FromImage(Image.FromFile("c:\\test2.png"));
-            PaintEventArgs e = new PaintEventArgs(t, new System.Drawing.Rectangle(0, 0, 110, 110));
-            Usercontrol_Paint(null, e);
+            using (Image img = Image.FromFile("c:\\test2.png"))
+            using (Graphics t = System.Drawing.Graphics.FromImage(img))
+            {
+                PaintEventArgs e = new PaintEventArgs(t, new System.Drawing.Rectangle(0, 0, 110, 110));
+                Usercontrol_Paint(null, e);
+            }
         }
         
         private void Usercontrol_Paint(object sender, System.Windows.Forms.PaintEventArgs e)
@@ -571,6 +578,7 @@ namespace cSharpDragon
                 // A random dark-field colour on each frame makes every test frame differ.
                 Random t;
                 t = new Random();
+                brushDarkfield.Dispose();
                 brushDarkfield = new System.Drawing.SolidBrush(System.Drawing.Color.FromArgb((int)(t.NextDouble() * 255), 100, 150));
             }
 
@@ -642,6 +650,7 @@ namespace cSharpDragon
                             p.AddArc(lox, loy, rp, rp, 180, 90);
                             p.CloseAllFigures();
                             e.Graphics.DrawPath(hlPen, p);
+                            p.Dispose();
                         }
                         
                         if (((highLightFields[firstField] & enHighlightField.moveStart) > 0) ||
@@ -694,7 +703,7 @@ namespace cSharpDragon
                     double alpha = 1;
                     clsMove model = m.move;
                     // A pulsing arrow stays fully opaque for one second and then fades as exp(-2(t
-                    // - 1)). At t = 2 this is about 0.135.
+                    // - 1)). At t = 2 this is about 0.135; after 3 seconds it is invisible.
                     if (m.animation == arrowAnimationEnum.pulse)
                     {
                         if (m.timeSinceStart() > 1)
@@ -706,13 +715,14 @@ namespace cSharpDragon
                                 // older than 3 seconds at paint time.
                                 timer1.Enabled = false;
                             }
-                            alpha = Math.Exp(-2 * (m.timeSinceStart() - 1));
+                            else alpha = Math.Exp(-2 * (m.timeSinceStart() - 1));
                         }
                     }
-                    // Each later arrow is fainter. The base alpha is 130 for the first arrow, 86
-                    // for the second and 65 for the third, then multiplied by the pulse factor.
-                    // The result never exceeds 130, so it stays within 0..255.
-                    System.Drawing.Pen p = new System.Drawing.Pen(System.Drawing.Color.FromArgb((int)(alpha * 130.0 * 100 / (100 + 50 * c)), 0, 255, 0));
+                    // Each later arrow is fainter. The base alpha is the arrow colour's (130 for the
+                    // default green) for the first arrow, two thirds of it for the second and half
+                    // for the third, then multiplied by the pulse factor. The result never exceeds
+                    // the colour's alpha, so it stays within 0..255.
+                    System.Drawing.Pen p = new System.Drawing.Pen(System.Drawing.Color.FromArgb((int)(alpha * m.color.A * 100.0 / (100 + 50 * c)), m.color));
                     c++;
                     p.Width = 0.2f * fieldsize.X;
                     p.EndCap = System.Drawing.Drawing2D.LineCap.ArrowAnchor;
@@ -736,6 +746,7 @@ namespace cSharpDragon
                     // Tension 0.4 bends the arrow slightly through the centres of the fields a
                     // multi-step move passes.
                     e.Graphics.DrawCurve(p, pnts, 0.4f);
+                    p.Dispose();
                 }
             }
 
@@ -770,6 +781,8 @@ namespace cSharpDragon
                         frameRateTestDone(this, animationFrameCounter / TD.TotalSeconds);
                 }
             }
+            f.Dispose();
+            hlPen.Dispose();
         }
 
         private void cancelDrag()

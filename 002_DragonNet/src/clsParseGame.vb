@@ -247,8 +247,8 @@ Public Class clsParseGame
                     End If
                 End If
                 ' A line that is not a tag. Before any move text, it is kept only if it holds a
-                ' digit or "{", so stray text between games is dropped. Mode becomes ingame even
-                ' when the line is dropped, so every later line is kept.
+                ' digit or "{", so stray text between games is dropped. Mode becomes ingame only
+                ' with a kept line, so every later line is kept.
                 If Not isHeader Then
                     validL = False
                     If mode = modeEnum.ingame Then
@@ -260,8 +260,10 @@ Public Class clsParseGame
                         If InStr(rl, "{") > 0 Then validL = True
                     End If
                     ' Move text is joined with one trailing space per line.
-                    If validL Then pdnGame = pdnGame & rl & " "
-                    mode = modeEnum.ingame
+                    If validL Then
+                        pdnGame = pdnGame & rl & " "
+                        mode = modeEnum.ingame
+                    End If
                 End If
             End If
         Next

@@ -15,8 +15,9 @@ Public Class clsReadTrace
         Console.WriteLine("femke is lief")
         Dim handle = FreeFile()
         FileOpen(handle, "traceselect.txt", OpenMode.Output)
+        Dim reader As IO.StreamReader = Nothing
         Try
-            Dim reader As IO.StreamReader = New IO.StreamReader(filename, True)
+            reader = New IO.StreamReader(filename, True)
             While Not reader.EndOfStream
                 line = reader.ReadLine()
                 Dim idc = idx Mod 512
@@ -68,6 +69,8 @@ Public Class clsReadTrace
             reader.Close()
         Catch e As Exception
             MsgBox(e.Message)
+            FileClose(handle)
+            If reader IsNot Nothing Then reader.Close()
             Return
         End Try
 

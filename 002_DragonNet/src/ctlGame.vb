@@ -40,8 +40,8 @@ Public Class ctlGame
             End Set
         End Property
         Public Sub move(x1 As Integer, y1 As Integer)
-            Top = x1
-            Left = y1
+            Left = x1
+            Top = y1
         End Sub
         ''' <summary>
         ''' Repaints one label in place, background rectangle first and then text. This lets a
@@ -55,6 +55,9 @@ Public Class ctlGame
             Dim stringBrush2 As New SolidBrush(Me.BackColor)
             g.FillRectangle(stringBrush2, Me.Left, Me.Top, Me.Width, Me.Height)
             g.DrawString(Me.Text, Me.Font, stringBrush, New Point(Me.Left, Me.Top))
+            stringBrush.Dispose()
+            stringBrush2.Dispose()
+            g.Dispose()
         End Sub
     End Class
 #End Region
@@ -108,6 +111,7 @@ Public Class ctlGame
         InitializeComponent()
         ' bm already exists here, because field initialisers run before the constructor body.
         picGame1.Image = bm
+        virtlab.bm = bm
 
         ' Add any initialization after the InitializeComponent() call.
 
@@ -322,6 +326,8 @@ Public Class ctlGame
         ' Drawn in its plain colour. The selection highlight is painted later by selectLabel
         ' through Refresh.
         g.DrawString(text, lblMove(n).Font, z, lblMove(n).Location)
+        z.Dispose()
+        g.Dispose()
     End Function
     ''' <summary>
     ''' Draws one game-tree node and, if recurse is set, its continuation and variants. The node's
@@ -844,7 +850,7 @@ Public Class ctlGame
     Public Function saveRescue() As Boolean
         Dim dataDir As String = resqueFile()
         saveRescue = True
-        saveGame(dataDir, True, False, True, False)
+        saveRescue = saveGame(dataDir, True, False, True, False)
 
     End Function
 
@@ -932,7 +938,7 @@ Public Class ctlGame
 
 
         'if there is no game to save, then omit the recursion
-        If curGame.plGameTree.listCount >= 0 Then recurseExportNode(0, True, True, False, fm, 0, saveMachineCommects)
+        If curGame.plGameTree.listCount > 0 Then recurseExportNode(0, True, True, False, fm, 0, saveMachineCommects)
 
 
         ' Compatibility mode ends the game text with the actual result instead of "*".
@@ -1169,7 +1175,7 @@ Public Class ctlGame
             End If
 
             If node = curGame.currentGameTreeNode And format_Renamed = "PRINT" Then
-                If CALC_MOVE_NUMBER Mod 1 = 0 Then
+                If CALC_MOVE_NUMBER Mod 2 = 0 Then
                     pdnString += "</div>*DIAGRAM*"
                 Else
                     pdnString += "</div>*DIAGRAM*" & exportClosingDiv

@@ -219,7 +219,11 @@ Public Class ctlGraph
             ' Same x scale as drawgraph, so the marker lines up with the plotted points.
             Dim x As Single = (curGame.currentMn / maxMoveNumber) * Me.Width
             e.Graphics.DrawLine(penCross, x, 0, x, Me.Height)
+            penCross.Dispose()
         End If
+        penGray.Dispose()
+        midFont.Dispose()
+        midBrush.Dispose()
     End Sub
     ''' <summary>
     ''' Logistic curve mapping a score to a winning chance between 0 and 1. 0 gives 0.5, +1000 gives
@@ -267,6 +271,7 @@ Public Class ctlGraph
         If num > 1 Then
             graphics.DrawLines(p, points)
         End If
+        p.Dispose()
     End Sub
 
     Sub checkAllContext(ByVal t As ToolStripMenuItem, ByVal mode As enScoreGraphMode)

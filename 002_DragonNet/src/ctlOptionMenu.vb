@@ -71,10 +71,10 @@ Public Class ctlOptionMenu
 
 
     Private Sub label_click(sender As Object, e As EventArgs)
-        ' Handlers of itemSelected still see the previous selectedItem, because it is assigned
-        ' only after the event, and no repaint follows.
-        RaiseEvent itemSelected(sender.tag)
+        ' As in selectUp, the clicked row is selected and painted before handlers of itemSelected run.
         selectedItem = sender
+        repaint(sender)
+        RaiseEvent itemSelected(sender.tag)
     End Sub
 
     Sub selectUp()

@@ -150,7 +150,8 @@ Partial Public Class ctlOptions
             Else
                 chkOpt(nOpt).Checked = curValue = "1"
             End If
-            AddHandler chkOpt(nOpt).CheckedChanged, AddressOf chkOpt0_CheckedChanged
+            ' chkOpt0 is wired through Handles, like cmbOpt0.
+            If nOpt > 0 Then AddHandler chkOpt(nOpt).CheckedChanged, AddressOf chkOpt0_CheckedChanged
         End If
 
         ' Adding to lstOptions raises listCount, which moves the next option one row down.

@@ -50,7 +50,8 @@ Public Class ctlPlayerInfo
         Dim playerNameSize As SizeF = g.MeasureString(name, fClock)
 
         If playerNameSize.Width >= pic.Width Then
-            fClock = New Font(Font.FontFamily, 10)
+            fClock.Dispose()
+            fClock = New Font(Font.FontFamily, 8)
             playerNameSize = g.MeasureString(name, fClock)
         End If
 
@@ -64,6 +65,8 @@ Public Class ctlPlayerInfo
 
         Dim nsize As SizeF = g.MeasureString(curPos.getClockAsFormattedString(color), fPlayer)
         g.DrawString(curPos.getClockAsFormattedString(color), fPlayer, brush, New Point((pic.Width - nsize.Width) / 2, playerNameSize.Height + 8))
+        fClock.Dispose()
+        fPlayer.Dispose()
     End Sub
     Public Sub forceUpdate()
         picName0.Invalidate()

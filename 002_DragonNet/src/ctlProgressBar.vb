@@ -44,6 +44,9 @@ Public Class ctlProgressBar
         e.Graphics.FillRectangle(linearGradientBrush1, New Rectangle(1, 1, percentage / 100 * (Me.Width - 2), Height - 2))
 
         e.Graphics.DrawString(status, Font, New Drawing.SolidBrush(Color.Orange), (Me.Width - statusSize.Width) / 2, (Me.Height - statusSize.Height) / 2)
+        linearGradientBrush1.Dispose()
+        solidBrush1.Dispose()
+        backgroundBrush.Dispose()
 
     End Sub
 End Class

@@ -48,8 +48,7 @@ Friend Class frmAnalyseGame
         Dim ftxt = "Draughts game"
         With fn
             .Filter = tr(ftxt, "", "", "", "", "", "") + " (*.pdn,*.txt)|*.pdn;*.txt"
-            frmMain.dialogOpen.ShowDialog()
-            Me.lblInFile.Text = frmMain.dialogOpen.FileName
+            If frmMain.dialogOpen.ShowDialog() = DialogResult.OK Then Me.lblInFile.Text = frmMain.dialogOpen.FileName
         End With
     End Sub
     Private Sub cmdOut_Click(eventSender As Object, eventArgs As EventArgs) Handles cmdOut.Click
@@ -58,8 +57,7 @@ Friend Class frmAnalyseGame
         With fn
             .Filter = tr(ftxt, "", "", "", "", "", "") + " (*.pdn,*.txt)|*.pdn;*.txt"
             frmMain.dialogSave.OverwritePrompt = True
-            frmMain.dialogSave.ShowDialog()
-            Me.lblOutfile.Text = frmMain.dialogSave.FileName
+            If frmMain.dialogSave.ShowDialog() = DialogResult.OK Then Me.lblOutfile.Text = frmMain.dialogSave.FileName
         End With
     End Sub
     Private Sub cmdStart_Click(eventSender As Object, eventArgs As EventArgs) Handles cmdStart.Click
@@ -145,6 +143,7 @@ Friend Class frmAnalyseGame
     End Sub
     Sub analyseCurrentGame()
         Dim time As Double
+        Dim threshold As Integer
 
         fe.lastCodeID = 34523
 
@@ -157,8 +156,11 @@ Friend Class frmAnalyseGame
             ' loadRow is 1-based while batchAnalyseNr counts from 0.
             frmImport.loadRow(batchAnalyseNr + 1)
             batchAnalyseNr = batchAnalyseNr + 1
+            ' The threshold as in cmdStart_Click: "Automatic" is sent as -1.
+            threshold = Int(1000 * Val(cmbThreshold.Text))
+            If cmbThreshold.Text = tr("Automatic", "", "", "", "", "", "") Then threshold = -1
             ' The last argument is 1 here and 0 in the interactive request.
-            frmInterface.sendDragon("anagame " & chkPlayer(0).CheckState & " " & chkPlayer(1).CheckState & " " & time & " " & Int(1000 * Val(cmbThreshold.Text)) & " 1")
+            frmInterface.sendDragon("anagame " & chkPlayer(0).CheckState & " " & chkPlayer(1).CheckState & " " & time & " " & threshold & " 1")
         End If
     End Sub
     Private Sub frmAnalyseGame_Load(eventSender As Object, eventArgs As EventArgs) Handles MyBase.Load

@@ -128,7 +128,7 @@ Public Class frmController
             For slaveIdx As Integer = 0 To slaveInfo.Count - 1
                 If slaveInfo(slaveIdx).plab IsNot Nothing Then
                     slaveInfo(slaveIdx).plab.Visible = False
-                    Controls.Remove(slaveInfo(slaveIdx).plab)
+                    panelCPU.Controls.Remove(slaveInfo(slaveIdx).plab)
                     slaveInfo(slaveIdx).plab = Nothing
                 End If
             Next
@@ -188,7 +188,7 @@ Public Class frmController
             For slaveIdx As Integer = 0 To slaveInfo.Count - 1
                 If slaveInfo(slaveIdx).plab IsNot Nothing Then
                     slaveInfo(slaveIdx).plab.Visible = False
-                    Controls.Remove(slaveInfo(slaveIdx).plab)
+                    panelCPU.Controls.Remove(slaveInfo(slaveIdx).plab)
                     slaveInfo(slaveIdx).plab = Nothing
                 End If
             Next
@@ -320,10 +320,9 @@ Public Class frmController
     End Sub
 
     Private Sub cmdTerminate_Click(sender As Object, e As EventArgs) Handles cmdTerminate.Click
-        Dim num As Integer = Val(txtThread.Text)
-        ' Only indices 0 to the current Threads value are killed. Exited processes keep their
-        ' reference.
-        For i = 0 To num
+        ' Every started process is killed, whatever the Threads box holds now. Exited processes
+        ' keep their reference.
+        For i = 0 To pSlave.GetUpperBound(0)
             If pSlave(i) IsNot Nothing Then
                 If Not pSlave(i).HasExited Then
                     pSlave(i).Kill()
@@ -402,8 +401,8 @@ Public Class frmController
         txtRemoteServer1.Text = GetSetting(My.Application.Info.Title, "controller", "server", txtRemoteServer1.Text)
         txtRemoteThreads1.Text = GetSetting(My.Application.Info.Title, "controller", "threads", txtRemoteThreads1.Text)
 
-        If File.Exists("cluster\master.txt") Then
-            clusterMasterFile = File.GetLastWriteTimeUtc("cluster\master.txt")
+        If File.Exists(drgDir & "\cluster\master.txt") Then
+            clusterMasterFile = File.GetLastWriteTimeUtc(drgDir & "\cluster\master.txt")
         Else
             clusterMasterFile = DateTime.MinValue
         End If
@@ -443,8 +442,8 @@ Public Class frmController
         Try
             ' The reply file is named by cluster ID and rewritten (no append) for each command, so
             ' it holds only the last reply.
-            clusterSlaveFile = "cluster\slave" & iniClusterID & ".txt"
-            reader = New IO.StreamReader("cluster\master.txt", True)
+            clusterSlaveFile = drgDir & "\cluster\slave" & iniClusterID & ".txt"
+            reader = New IO.StreamReader(drgDir & "\cluster\master.txt", True)
             Do While Not reader.EndOfStream()
                 s = reader.ReadLine()
                 Dim command As String = Piece(s, " ", 1)
@@ -475,6 +474,7 @@ Public Class frmController
             reader.Close()
 
         Catch ex As Exception
+            If reader IsNot Nothing Then reader.Close()
         End Try
 
 

@@ -69,6 +69,12 @@ Public Class frmGraph
         Dim yt As Integer = CInt(y1 / h * ClientRectangle.Height)
         e.Graphics.DrawLine(Pens.CornflowerBlue, New Point(0, yt), New Point(Me.Width, yt))
         e.Graphics.DrawLine(Pens.CornflowerBlue, New Point(xt, 0), New Point(xt, Me.Height))
+        For i = 0 To 3
+            brushPNIDC(i).Dispose()
+            pointBrush(i).Dispose()
+        Next
+        fntT.Dispose()
+        brushT.Dispose()
     End Sub
 
     ''' <summary>

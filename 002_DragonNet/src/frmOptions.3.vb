@@ -59,7 +59,7 @@ Partial Class frmOptions
     Private Sub cmdEditEndgame_Click()
         Dim settingsFolder As String
         settingsFolder = System.Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData) + "\DORDEREX Software\Dragon Dammen"
-        Shell(settingsFolder & "\endgame.ini", AppWinStyle.NormalFocus, False, -1)
+        frmMain.ShellExecute(IntPtr.Zero, "open", settingsFolder & "\endgame.ini", "", "", 1)
     End Sub
 
     Private Sub cmdGenerate_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdGenerate.Click

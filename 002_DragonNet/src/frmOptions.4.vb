@@ -66,9 +66,9 @@ Partial Friend Class frmOptions
         ' "option<n>".
         varSaved = settings.getValue("options-" & savedCSV, "option" & nOpt, "")
 
-        ' Only indices below the array's upper bound are filled. Any other index shows a message,
+        ' Only indices up to the array's upper bound are filled. Any other index shows a message,
         ' and nothing is built or added to lstOptions.
-        If nOpt >= lblOpt.GetUpperBound(0) Then
+        If nOpt > lblOpt.GetUpperBound(0) Then
             MsgBox(tr("too many options"))
         Else
             ' Slot 0 reuses the controls placed in the designer. Higher slots get new controls.
@@ -168,15 +168,16 @@ Partial Friend Class frmOptions
 
 
     ''' <summary>
-    ''' The close is cancelled and the form only hidden, so the instance and its controls stay alive
-    ''' for reopening; shown modal, it closes, which ends ShowDialog and keeps the instance too. The
-    ''' chosen tab is saved on every close.
+    ''' A close by the user is cancelled and the form only hidden, so the instance and its controls
+    ''' stay alive for reopening; shown modal, it closes, which ends ShowDialog and keeps the instance
+    ''' too. Other close reasons (program exit, shutdown) are not cancelled. The chosen tab is saved
+    ''' on every close.
     ''' </summary>
     Private Sub frmOptions_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim Cancel As Boolean = eventArgs.Cancel
         Dim UnloadMode As System.Windows.Forms.CloseReason = eventArgs.CloseReason
         settings.setValue("options", "selectedtab", SSTab1.SelectedIndex)
-        Cancel = Not Me.Modal
+        Cancel = Not Me.Modal And UnloadMode = CloseReason.UserClosing
         Me.Hide()
 
 

@@ -37,7 +37,8 @@ Public Class frmProfile
     End Sub
 
     Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdd.Click
-        If Trim(txtAdd.Text) <> "" Then
+        ' "|" separates the names in the stored list, so a name holding it is not added.
+        If Trim(txtAdd.Text) <> "" And InStr(txtAdd.Text, "|") = 0 Then
             ListBox1.Items.Add(txtAdd.Text)
         End If
     End Sub

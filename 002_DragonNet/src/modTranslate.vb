@@ -93,7 +93,7 @@ Module ModTranslate
 			'read a line
 			s = Trim(srIn.ReadLine)
 			'if the last line had content and this line is empty than add the xx: line
-			If Trim(s) = "" And InStr(sLast, ":") > 0 Then
+			If Trim(s) = "" And InStr(sLast, ":") > 0 And Left(sLast, 3) <> "xx:" Then
 				swOut.WriteLine("xx:")
 			End If
 			swOut.WriteLine(s)
@@ -178,6 +178,7 @@ Module ModTranslate
                         cols(3) = ""
                         cols(4) = ""
                         cols(5) = ""
+                        cols(6) = ""
                         bIns = False
                     ElseIf Left(s, 3) = "du:" Then
                         cols(2) = sv
@@ -205,6 +206,7 @@ Module ModTranslate
             ' A missing file or a duplicate English text ends loading here; entries read so far
             ' stay, and tr falls back to English for the rest.
             MsgBox(ex.Message)
+            If srIn IsNot Nothing Then srIn.Close()
         End Try
     End Sub
 	

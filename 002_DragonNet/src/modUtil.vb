@@ -44,11 +44,11 @@ Module modUtil
         Dim sublen As Integer
         Dim spos, beginpos, endpos, piecepos As Integer
 				
-        If (p2 = 0) Then
-            p2 = p1
-        End If
         If (p1 < 1) Then
             p1 = 1
+        End If
+        If (p2 = 0) Then
+            p2 = p1
         End If
         If (p1 > p2) Then
             Piece = ""

@@ -95,12 +95,21 @@ Public Class DamExchangeTests
         Dim port As Integer = freePort()
         Dim peer As Process = startPeer("-dxp host -dxpport " & port)
         Try
+            Dim refused As Boolean
+            whenShown(Function(m) m.GetType().Name = "MessageBoxForm", Sub(m)
+                                                                          refused = True
+                                                                          controls(Of Windows.Forms.Button)(m).First().PerformClick()
+                                                                      End Sub)
+            ' An empty port is refused with a message and the dialog stays; then the right one.
             whenShown(Function(f) TypeOf f Is frmDamExchangeAskIP, Sub(f)
+                                                                      CType(f, frmDamExchangeAskIP).txtPort.Text = ""
+                                                                      CType(f, frmDamExchangeAskIP).cmdOk.PerformClick()
                                                                       CType(f, frmDamExchangeAskIP).txtPort.Text = CStr(port)
                                                                       CType(f, frmDamExchangeAskIP).cmdOk.PerformClick()
                                                                   End Sub)
             openDamExchange(True, False)
             waitForPlies(4)
+            Assert.True(refused)
             Assert.True(ui(Function() mainForm.noInterface AndAlso mainForm.Enabled))
             ui(Sub() dxp.cmdStop.PerformClick())
             waitFor(Function() dxp.savedFile <> "")

@@ -24,7 +24,8 @@ Public Class FileTests
         Assert.Equal("Dora", ui(Function() curGame.pdnBlack))
 
         Dim saved As String = IO.Path.GetTempFileName() & ".pdn"
-        Assert.True(ui(Function() mainForm.game.saveGame(saved)))
+        saveAs(saved)
+        Assert.True(ui(Function() mainForm.game.saveGame("")))
         Dim games As New List(Of clsGame)
         Dim p As New clsParseGame
         p.init(games)
@@ -34,6 +35,9 @@ Public Class FileTests
         Assert.Equal("2-0", games(0).pdnResult)
         Assert.Equal("Club", games(0).pdnEvent)
         Assert.Matches("1\. 33-29 17-21 +2\. 31-26", games(0).pdnMoves)
+        ' A cancelled Save As saves nothing, though the dialog still holds the last name.
+        whenShown(Function(d) d.Text = "Save As", Sub(d) controls(Of Windows.Forms.Button)(d).First(Function(b) b.Text = "Cancel").PerformClick())
+        Assert.False(ui(Function() mainForm.game.saveGame("")))
 
         Dim html As String = IO.Path.GetTempFileName() & ".html"
         Assert.True(ui(Function() mainForm.game.saveGame(html)))
@@ -83,16 +87,31 @@ Public Class FileTests
         startProgram()
         Dim f As String = pdnFile(twoGames)
         Dim out As String = IO.Path.GetTempFileName() & ".pdn"
+        Dim refused As Boolean
+        whenShown(Function(m) m.GetType().Name = "MessageBoxForm", Sub(m)
+                                                                      refused = True
+                                                                      controls(Of Windows.Forms.Button)(m).First().PerformClick()
+                                                                  End Sub)
         ui(Sub()
                Dim a = DragonNet.My.MyProject.Forms.frmAnalyseGame
                a.Show()
                a.chkBatchMode.Checked = True
                a.cmbTime.SelectedIndex = 0
+               a.cmbThreshold.SelectedIndex = 0
                a.lblInFile.Text = f
-               a.lblOutfile.Text = out
+               a.lblOutfile.Text = ""
                a.cmdStart.PerformClick()
            End Sub)
+        ' Without an output file the batch does not start.
+        Assert.True(refused)
+        Assert.False(ui(Function() batchAnalyseMode))
+        ui(Sub()
+               DragonNet.My.MyProject.Forms.frmAnalyseGame.lblOutfile.Text = out
+               DragonNet.My.MyProject.Forms.frmAnalyseGame.cmdStart.PerformClick()
+           End Sub)
         waitFor(Function() Not batchAnalyseMode And IO.File.Exists(out))
+        ' The threshold "Automatic" reaches the engine as -1.
+        Assert.Matches("> anagame \d \d 0 -1 1", ui(Function() frmInterface.txtOutput.Text))
         Dim games As New List(Of clsGame)
         Dim p As New clsParseGame
         p.init(games)
