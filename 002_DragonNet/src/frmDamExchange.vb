@@ -93,7 +93,7 @@ Public Class frmDamExchange
         closeLink()
         ' the options' blunder check and databases, the level and the game mode again
         sendOptionsToEngine()
-        frmInterface.sendDragon(fe.lastSetTime)
+        If fe.lastSetTime <> "" Then frmInterface.sendDragon(fe.lastSetTime)
         frmMain.setGameMode(frmMain.gameMode)
         If frmMain.noInterface Then
             frmMain.noInterface = False

@@ -2,7 +2,7 @@ Public Class frmDamExchangeAskIP
     Private WithEvents formbase As New clsFormBase(Me, False)
 
     Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOk.Click
-        ' A port that is no number from 1 to 65535 keeps the dialog open and is not saved.
+        ' A port that is not a number from 1 to 65535 keeps the dialog open and is not saved.
         If Not IsNumeric(txtPort.Text) OrElse Val(txtPort.Text) < 1 OrElse Val(txtPort.Text) > 65535 Then
             MsgBox(tr("Invalid port %1", txtPort.Text))
             Exit Sub
