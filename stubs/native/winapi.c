@@ -48,7 +48,7 @@
 
 /* ---------------------------------------------------------------- kernel32 */
 
-/* SYSTEM_INFO as declared in frmOptions.4.vb / ctlOptions.2.vb: nine Integers. */
+/* SYSTEM_INFO as declared in frmOptions.EngineOptions.vb / ctlOptions.Handlers.vb: nine Integers. */
 typedef struct {
     uint32_t dwOemID;              /* wProcessorArchitecture in the low word */
     uint32_t dwPageSize;
