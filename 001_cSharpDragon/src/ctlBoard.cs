@@ -150,7 +150,6 @@ namespace cSharpDragon
             private double _viewAngle = 0;
             private bool _showFieldNumbers = false;
             private Color _backColorSetup, _backColorNormal;
-            private ctlBoard parentControl;
 
             // eventhandler 
             public event EventHandler repaintRequired;
@@ -255,10 +254,10 @@ namespace cSharpDragon
         {
             animationFrameCounter = 0;
             inFrameRateTest = true;
-            TimeframeRateTestStart = DateTime.Now;
+            frameRateTestStart = DateTime.Now;
             Invalidate();
         }
-        DateTime TimeframeRateTestStart;
+        DateTime frameRateTestStart;
 
         // Functions
         public ctlBoard()
@@ -278,9 +277,9 @@ namespace cSharpDragon
             // Subscribed after the initial values are set, so those assignments raise no repaint
             // or colour event.
             visuals.repaintRequired += new EventHandler(visuals_repaintRequired);
-            System.Drawing.Graphics tt = System.Drawing.Graphics.FromImage(bitmapShadow);
+            System.Drawing.Graphics g = System.Drawing.Graphics.FromImage(bitmapShadow);
             // Fills 60x60 at offset 1, leaving a transparent 1-pixel border around the shadow.
-            tt.FillRectangle(new System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(70, 0, 0, 0)), 1,1,shadowSize,shadowSize);
+            g.FillRectangle(new System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(70, 0, 0, 0)), 1,1,shadowSize,shadowSize);
              // Create Shadow
 
         }
@@ -355,46 +354,44 @@ namespace cSharpDragon
             // design DPI.
             return CurrentAutoScaleDimensions.Height / 13;
         }
-        void drawPiece(Graphics g, piecetype pcType, Point Location, bool lifted)
+        void drawPiece(Graphics g, piecetype pcType, Point location, bool lifted)
         {
-            int ytrans = fieldsize.X / 8;
-            if (lifted) ytrans *= 2;
             if (pcType == piecetype.whiteMan)
             {
-                if (!lifted) g.DrawImage(picWhiteManNormal.Image, Location.X + padding.X, Location.Y + padding.Y, imageWidth, imageWidth);
-                if (lifted) g.DrawImage(picWhiteManMoving.Image, Location.X + padding.X, Location.Y + padding.Y, imageWidth, imageWidth);
+                if (!lifted) g.DrawImage(picWhiteManNormal.Image, location.X + padding.X, location.Y + padding.Y, imageWidth, imageWidth);
+                if (lifted) g.DrawImage(picWhiteManMoving.Image, location.X + padding.X, location.Y + padding.Y, imageWidth, imageWidth);
             }
             if (pcType == piecetype.whiteKing)
             {
                 if (!lifted)
                 {
-                    g.DrawImage(picWhiteManNormal.Image, Location.X + padding.X, Location.Y + padding.Y, imageWidth, imageWidth);
+                    g.DrawImage(picWhiteManNormal.Image, location.X + padding.X, location.Y + padding.Y, imageWidth, imageWidth);
                     // A king is two stacked men, the upper one raised by a sixth of the image
                     // width.
-                    g.DrawImage(picWhiteManNormal.Image, Location.X + padding.X, Location.Y + padding.Y - imageWidth / 6, imageWidth, imageWidth);
+                    g.DrawImage(picWhiteManNormal.Image, location.X + padding.X, location.Y + padding.Y - imageWidth / 6, imageWidth, imageWidth);
                 }
                 if (lifted)
                 {
-                    g.DrawImage(picWhiteManMoving.Image, Location.X + padding.X, Location.Y + padding.Y, imageWidth, imageWidth);
-                    g.DrawImage(picWhiteManMoving.Image, Location.X + padding.X, Location.Y + padding.Y - imageWidth / 6, imageWidth, imageWidth);
+                    g.DrawImage(picWhiteManMoving.Image, location.X + padding.X, location.Y + padding.Y, imageWidth, imageWidth);
+                    g.DrawImage(picWhiteManMoving.Image, location.X + padding.X, location.Y + padding.Y - imageWidth / 6, imageWidth, imageWidth);
                 }
             }
             if (pcType == piecetype.blackMan)
             {
-                if (!lifted) g.DrawImage(picBlackManNormal.Image, Location.X + padding.X, Location.Y + padding.Y, imageWidth, imageWidth);
-                if (lifted) g.DrawImage(picBlackManMoving.Image, Location.X + padding.X, Location.Y + padding.Y, imageWidth, imageWidth);
+                if (!lifted) g.DrawImage(picBlackManNormal.Image, location.X + padding.X, location.Y + padding.Y, imageWidth, imageWidth);
+                if (lifted) g.DrawImage(picBlackManMoving.Image, location.X + padding.X, location.Y + padding.Y, imageWidth, imageWidth);
             }
             if (pcType == piecetype.blackKing)
             {
                 if (!lifted)
                 {
-                    g.DrawImage(picBlackManNormal.Image, Location.X + padding.X, Location.Y + padding.Y, imageWidth, imageWidth);
-                    g.DrawImage(picBlackManNormal.Image, Location.X + padding.X, Location.Y + padding.Y - imageWidth / 6, imageWidth, imageWidth);
+                    g.DrawImage(picBlackManNormal.Image, location.X + padding.X, location.Y + padding.Y, imageWidth, imageWidth);
+                    g.DrawImage(picBlackManNormal.Image, location.X + padding.X, location.Y + padding.Y - imageWidth / 6, imageWidth, imageWidth);
                 }
                 if (lifted)
                 {
-                    g.DrawImage(picBlackManMoving.Image, Location.X + padding.X, Location.Y + padding.Y, imageWidth, imageWidth);
-                    g.DrawImage(picBlackManMoving.Image, Location.X + padding.X, Location.Y + padding.Y - imageWidth / 6, imageWidth, imageWidth);
+                    g.DrawImage(picBlackManMoving.Image, location.X + padding.X, location.Y + padding.Y, imageWidth, imageWidth);
+                    g.DrawImage(picBlackManMoving.Image, location.X + padding.X, location.Y + padding.Y - imageWidth / 6, imageWidth, imageWidth);
                 }
             }
 
@@ -407,22 +404,22 @@ namespace cSharpDragon
         /// </summary>
         int getFieldNr(Point location)
         {
-            int xra = (int)Math.Floor((double)(location.X - innerBoard.Left) / fieldsize.X);
-            int yra = (int)Math.Floor((double)(location.Y - innerBoard.Top) / fieldsize.Y);
+            int column = (int)Math.Floor((double)(location.X - innerBoard.Left) / fieldsize.X);
+            int row = (int)Math.Floor((double)(location.Y - innerBoard.Top) / fieldsize.Y);
             int fieldNr;
-            if (xra < 0 || xra > 9) return -1;
-            if (yra < 0 || yra > 9) return -1;
-            if ((xra + yra) % 2 == 0) return -1;
+            if (column < 0 || column > 9) return -1;
+            if (row < 0 || row > 9) return -1;
+            if ((column + row) % 2 == 0) return -1;
             // Even rows start with a light square, so dark columns there are odd. Example: column
             // 1 in row 0 is field 1, column 0 in row 1 is field 6, and column 8 in row 9 is field
             // 50.
-            if (yra % 2 == 0)
+            if (row % 2 == 0)
             {
-                fieldNr = 5 * yra + (xra + 1) / 2;
+                fieldNr = 5 * row + (column + 1) / 2;
             }
             else
             {
-                fieldNr = 5 * yra + (xra + 2) / 2;
+                fieldNr = 5 * row + (column + 2) / 2;
             }
             if ((visuals.viewAngle > -90) && (visuals.viewAngle < 90))
             {
@@ -483,8 +480,8 @@ namespace cSharpDragon
         {
             System.Drawing.Rectangle r;
             r = new System.Drawing.Rectangle();
-            System.Drawing.Rectangle innerB;
-            innerB = new System.Drawing.Rectangle();
+            System.Drawing.Rectangle outerB;
+            outerB = new System.Drawing.Rectangle();
 
             int t;
             int o, i;
@@ -496,10 +493,10 @@ namespace cSharpDragon
             if (i < 10) i = 10;
             o = i + 2;
 
-            innerB.X = (this.Width - o) / 2;
-            innerB.Y = (this.Height - o) / 2;
-            innerB.Width = o;
-            innerB.Height = o;
+            outerB.X = (this.Width - o) / 2;
+            outerB.Y = (this.Height - o) / 2;
+            outerB.Width = o;
+            outerB.Height = o;
 
             r.X = (this.Width - i) / 2;
             r.Y = (this.Height - i) / 2;
@@ -520,9 +517,9 @@ namespace cSharpDragon
         public void forcePaint()
         {
             using (Image img = Image.FromFile("c:\\test2.png"))
-            using (Graphics t = System.Drawing.Graphics.FromImage(img))
+            using (Graphics g = System.Drawing.Graphics.FromImage(img))
             {
-                PaintEventArgs e = new PaintEventArgs(t, new System.Drawing.Rectangle(0, 0, 110, 110));
+                PaintEventArgs e = new PaintEventArgs(g, new System.Drawing.Rectangle(0, 0, 110, 110));
                 Usercontrol_Paint(null, e);
             }
         }
@@ -576,10 +573,10 @@ namespace cSharpDragon
             if (inFrameRateTest)
             {
                 // A random dark-field colour on each frame makes every test frame differ.
-                Random t;
-                t = new Random();
+                Random random;
+                random = new Random();
                 brushDarkfield.Dispose();
-                brushDarkfield = new System.Drawing.SolidBrush(System.Drawing.Color.FromArgb((int)(t.NextDouble() * 255), 100, 150));
+                brushDarkfield = new System.Drawing.SolidBrush(System.Drawing.Color.FromArgb((int)(random.NextDouble() * 255), 100, 150));
             }
 
             // The shadow bitmap has a 60-pixel filled area inside a 1-pixel transparent border.
@@ -596,18 +593,18 @@ namespace cSharpDragon
             
             // Counts field numbers in screen order over the dark squares. Only an angle of exactly
             // 0 draws ascending from 1; any other angle starts at 50 and counts down.
-            int firstField = 1, inc = 1;
+            int fieldNr = 1, inc = 1;
             if (visuals.viewAngle == 0)
             {
-                firstField = 1;
+                fieldNr = 1;
                 inc = 1;
             }
             else
             {
-                firstField = 50;
+                fieldNr = 50;
                 inc = -1;
             }
-            System.Drawing.Pen hlPen = new System.Drawing.Pen(System.Drawing.Color.FromArgb(200, 255, 255, 255), (float)(fieldsize.X / 12));
+            System.Drawing.Pen hlPen = new System.Drawing.Pen(System.Drawing.Color.FromArgb(200, 255, 255, 255), fieldsize.X / 12);
             if (backGroundImage != null)
             {
                 e.Graphics.DrawImage(backGroundImage,
@@ -626,7 +623,7 @@ namespace cSharpDragon
                         if (backGroundImage == null) e.Graphics.FillRectangle(brushDarkfield, innerBoard.Left + fieldsize.X * x, innerBoard.Top + fieldsize.Y * y, fieldsize.X, fieldsize.Y);
                         // Highlight flags are indexed by field number, not by screen square, so
                         // highlights follow their field when the view is turned.
-                        if (((highLightFields[firstField] & enHighlightField.mouseover) > 0))
+                        if (((highLightFields[fieldNr] & enHighlightField.mouseover) > 0))
                         {
                             int rp = fieldsize.X / 2;
                             // Insets the outline by half the pen width so the stroke stays inside
@@ -653,8 +650,8 @@ namespace cSharpDragon
                             p.Dispose();
                         }
                         
-                        if (((highLightFields[firstField] & enHighlightField.moveStart) > 0) ||
-                            ((highLightFields[firstField] & enHighlightField.moveEnd) > 0)) 
+                        if (((highLightFields[fieldNr] & enHighlightField.moveStart) > 0) ||
+                            ((highLightFields[fieldNr] & enHighlightField.moveEnd) > 0)) 
                         {
                             e.Graphics.FillRectangle(
                                 new System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(80, 0, 255, 0)),
@@ -663,7 +660,7 @@ namespace cSharpDragon
                                 fieldsize.X,
                                 fieldsize.Y);
                         }
-                        if (((highLightFields[firstField] & enHighlightField.lastmove) > 0) && _highLightLastmove)
+                        if (((highLightFields[fieldNr] & enHighlightField.lastmove) > 0) && _highLightLastmove)
                         {
                             e.Graphics.FillRectangle(
                                 new System.Drawing.SolidBrush(System.Drawing.Color.FromArgb(45, 255, 0, 255)),
@@ -675,11 +672,11 @@ namespace cSharpDragon
                         if (visuals.showFieldNumbers)
                         {
                             System.Drawing.Brush usedBrush = brushFieldNumbers;
-                            if (((highLightFields[firstField] & enHighlightField.moveStart) > 0) ||
-                                ((highLightFields[firstField] & enHighlightField.moveEnd) > 0))
+                            if (((highLightFields[fieldNr] & enHighlightField.moveStart) > 0) ||
+                                ((highLightFields[fieldNr] & enHighlightField.moveEnd) > 0))
                                 usedBrush = brushFieldNumbersHL;
 
-                            e.Graphics.DrawString(firstField.ToString("F0"),
+                            e.Graphics.DrawString(fieldNr.ToString("F0"),
                                                   f,
                                                   usedBrush, innerBoard.Left + fieldsize.X * x, innerBoard.Top + fieldsize.Y * y);
 
@@ -688,9 +685,9 @@ namespace cSharpDragon
                         // second image, which extends into the row above, therefore covers what
                         // that row already drew.
                         drawPiece(e.Graphics,
-                        brd[firstField],
+                        brd[fieldNr],
                         new Point(innerBoard.Left + fieldsize.X * x, innerBoard.Top + fieldsize.Y * y), false);
-                        firstField += inc;
+                        fieldNr += inc;
                     }
                 }
             }
@@ -731,17 +728,12 @@ namespace cSharpDragon
                     List<int> path;
                     path = model.path();
                     Point[] pnts;
-                    Point last;
                     pnts = new Point[path.Count];
                     // The move path must hold at least one field, or indexing path[0] throws.
-                    last = getLocationCenter(path[0]);
-                    pnts[0] = last;
+                    pnts[0] = getLocationCenter(path[0]);
                     for (int j = 1; j < path.Count; j++)
                     {
-                        Point current;
-                        current = getLocationCenter(path[j]);
-                        pnts[j] = current;
-                        last = current;
+                        pnts[j] = getLocationCenter(path[j]);
                     }
                     // Tension 0.4 bends the arrow slightly through the centres of the fields a
                     // multi-step move passes.
@@ -769,7 +761,7 @@ namespace cSharpDragon
                     f,
                     new System.Drawing.SolidBrush(System.Drawing.Color.Red), new Point(0, 0));
                 TimeSpan TD;
-                TD = DateTime.Now - TimeframeRateTestStart;
+                TD = DateTime.Now - frameRateTestStart;
                 // During the test every paint invalidates again, so frames follow each other as
                 // fast as possible. After 2 seconds the rate is frames divided by elapsed seconds.
                 // Example: 120 frames in 2.01 s reports about 59.7.
@@ -841,11 +833,9 @@ namespace cSharpDragon
        // Animation
        public void showMove(string guideMove)
        {
-           string[] gmhalves = guideMove.Split(' ');
            PointF dir;
            float Time;
            float freezeFactor;
-           DateTime now;
            dir = new PointF();
            
            clsMove model = new clsMove(guideMove);
@@ -924,8 +914,6 @@ namespace cSharpDragon
 
             moveAnimation = false;
             brd[path[path.Count - 1]] = mouseDragPiece;
-
-            now = DateTime.Now;
        }
 
         // Events
@@ -991,9 +979,7 @@ namespace cSharpDragon
                                 if (movelist.Item(i).endPos == fieldNr)
                                 {
                                     showMove(movelist.Item(i).strMove);
-                                    clsMove m = movelist.Item(i);
-
-                                    moveEventArgs mvE = new moveEventArgs(i,m);
+                                    moveEventArgs mvE = new moveEventArgs(i, movelist.Item(i));
                                     // moveDone fires only after showMove has finished the
                                     // animation and placed the piece.
                                     if (moveDone != null) moveDone(this, mvE); 
@@ -1012,9 +998,7 @@ namespace cSharpDragon
                                 if (movelist.Item(i).startPos == fieldNr)
                                 {
                                     showMove(movelist.Item(i).strMove);
-                                    clsMove m = movelist.Item(i);
-
-                                    moveEventArgs mvE = new moveEventArgs(i, m);
+                                    moveEventArgs mvE = new moveEventArgs(i, movelist.Item(i));
                                     if (moveDone != null) moveDone(this, mvE);
 
                                     return;
@@ -1130,9 +1114,7 @@ namespace cSharpDragon
                 // The start field was already emptied on mouse down, so only the end field is set
                 // here.
                 brd[endPosition] = mouseDragPiece;
-                clsMove m = movelist.Item(moveIndex);
-
-                moveEventArgs e2 = new moveEventArgs(moveIndex, m);
+                moveEventArgs e2 = new moveEventArgs(moveIndex, movelist.Item(moveIndex));
                 if (moveDone != null) moveDone(this, e2); 
             }
             // Start-field highlights shown by a click are removed on the next mouse up.
