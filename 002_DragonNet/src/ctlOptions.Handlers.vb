@@ -1,5 +1,3 @@
-Imports draughts
-
 Partial Public Class ctlOptions
     Inherits System.Windows.Forms.UserControl
 
@@ -44,14 +42,14 @@ Partial Public Class ctlOptions
         fe.lastCodeID = 4279
         ' strOpt is a space-separated token list. The word after "type", "default" or "option" is
         ' read as its value, and every "var" token forces a combo.
-        Dim a() As String = Split(strOpt)
-        For ctr As Integer = 0 To a.GetUpperBound(0)
-            If a(ctr) = "type" Then type = a(ctr + 1)
-            If a(ctr) = "var" Then type = "combo"
-            If a(ctr) = "default" Then defaultValue = Val(a(ctr + 1))
+        Dim parts() As String = Split(strOpt)
+        For ctr As Integer = 0 To parts.GetUpperBound(0)
+            If parts(ctr) = "type" Then type = parts(ctr + 1)
+            If parts(ctr) = "var" Then type = "combo"
+            If parts(ctr) = "default" Then defaultValue = Val(parts(ctr + 1))
             ' nOpt is a field, so a line with no "option" token reuses the index from the previous
             ' call.
-            If a(ctr) = "option" Then nOpt = a(ctr + 1)
+            If parts(ctr) = "option" Then nOpt = parts(ctr + 1)
         Next ctr
 
 
@@ -107,14 +105,13 @@ Partial Public Class ctlOptions
             ' mid-build.
             cmbOpt(nOpt).Enabled = False
 
-            For i As Integer = 0 To a.GetUpperBound(0)
-                If a(i) = "var" Then
-                    Dim tmp As String = Replace(a(i + 1), "_", " ")
-                    Dim itm As New comboOption(tmp, a(i + 1))
+            For i As Integer = 0 To parts.GetUpperBound(0)
+                If parts(i) = "var" Then
+                    Dim itm As New comboOption(Replace(parts(i + 1), "_", " "), parts(i + 1))
                     cmbOpt(nOpt).Items.Add(itm)
                     ' The stored setting is matched against the untranslated token, so changing
                     ' the language does not lose the selection.
-                    If curValue <> "" And curValue = a(i + 1) Then
+                    If curValue <> "" And curValue = parts(i + 1) Then
                         cmbOpt(nOpt).SelectedIndex = cmbOpt(nOpt).Items.Count - 1
                         selected = True
                     End If
@@ -123,7 +120,7 @@ Partial Public Class ctlOptions
 
             ' The default index is applied only when no stored value matched and it is in range.
             ' With 3 items and default 3, nothing is selected.
-            If Val(defaultValue) < cmbOpt(nOpt).Items.Count And Not selected Then
+            If defaultValue < cmbOpt(nOpt).Items.Count And Not selected Then
                 cmbOpt(nOpt).SelectedIndex = defaultValue
             End If
 
@@ -390,8 +387,7 @@ err_:
             frmMain.ctlPosition.bd.backGroundImage = Nothing
         Else
             Try
-                Dim fname As String = CType(cmbBackground.SelectedItem, clsCmbItem).value
-                frmMain.ctlPosition.bd.backGroundImage = New System.Drawing.Bitmap(fname)
+                frmMain.ctlPosition.bd.backGroundImage = New System.Drawing.Bitmap(CType(cmbBackground.SelectedItem, clsCmbItem).value)
             Catch ex As Exception
                 ' If the bitmap cannot be loaded, the previous image stays and the error text is
                 ' shown.
@@ -425,7 +421,7 @@ err_:
         Dim lpMinimumApplicationAddress As Integer
         Dim lpMaximumApplicationAddress As Integer
         Dim dwActiveProcessorMask As Integer
-        Dim dwNumberOrfProcessors As Integer
+        Dim dwNumberOfProcessors As Integer
         Dim dwProcessorType As Integer
         Dim dwAllocationGranularity As Integer
         Dim dwReserved As Integer

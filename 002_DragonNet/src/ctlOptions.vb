@@ -114,9 +114,6 @@ Partial Public Class ctlOptions
     ''' </summary>
     Dim cmbOpt() As ComboBox
     Dim loaded As Boolean
-    ''' <summary>
-    ''' An untyped ArrayList, so each item must be cast when it is read back.
-    ''' </summary>
     Dim cmbTutorTags As ArrayList
     Dim currentPanel As Panel
 

@@ -7,7 +7,7 @@ Partial Friend Class frmOptions
         Dim lpMinimumApplicationAddress As Integer
         Dim lpMaximumApplicationAddress As Integer
         Dim dwActiveProcessorMask As Integer
-        Dim dwNumberOrfProcessors As Integer
+        Dim dwNumberOfProcessors As Integer
         Dim dwProcessorType As Integer
         Dim dwAllocationGranularity As Integer
         Dim dwReserved As Integer
@@ -41,10 +41,10 @@ Partial Friend Class frmOptions
         Dim [type] As String
         Dim defaultValue As Integer
         Dim varSaved As String
-        Dim savedCSV As String
+        Dim savedEngineCode As String
 
         [type] = ""
-        savedCSV = settings.getValue("options", "enginecode", "")
+        savedEngineCode = settings.getValue("options", "enginecode", "")
 
         defaultValue = 0
         fe.lastCodeID = 4279
@@ -64,7 +64,7 @@ Partial Friend Class frmOptions
 
         ' Saved values are stored per engine, in section "options-<engine code>" under the key
         ' "option<n>".
-        varSaved = settings.getValue("options-" & savedCSV, "option" & nOpt, "")
+        varSaved = settings.getValue("options-" & savedEngineCode, "option" & nOpt, "")
 
         ' Only indices up to the array's upper bound are filled. Any other index shows a message,
         ' and nothing is built or added to lstOptions.

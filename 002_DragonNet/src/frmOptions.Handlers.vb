@@ -97,7 +97,6 @@ Partial Friend Class frmOptions
 		Dim hWnd As Integer
 		Dim reply As Integer
 		hWnd = cmbEngine.Handle.ToInt32
-		Const CB_SETDROPPEDWIDTH As Short = &H160s
 		' Widens the open list to 1.5 times the combo width, e.g. 200 px becomes 300 px.
 		SendMessage(hWnd, CB_SETDROPPEDWIDTH, CInt(cmbEngine.Width * 1.5), reply)
 	End Sub
@@ -177,9 +176,8 @@ Partial Friend Class frmOptions
         ' SaveSetting writes to the registry under the application title, not to the settings
         ' object.
         If cmbLanguage.SelectedIndex + 1 <> CInt(language) Then
-            Const prompt As String = "In order to change the language, restart the program"
             'UPGRADE_WARNING: Konstante vbOKOnly hat eine neue Verhaltensweise. Klicken Sie hier für weitere Informationen: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="2EED02CB-5C0E-4DC1-AE94-4FAA3A30F51A"'
-            MsgBox(tr(prompt))
+            MsgBox(tr("In order to change the language, restart the program"))
         End If
         SaveSetting(My.Application.Info.Title, "options", "language", CStr(cmbLanguage.SelectedIndex + 1))
         settings.setValue("options", "cmbfontsize", CStr(cmbFontsize.SelectedIndex))

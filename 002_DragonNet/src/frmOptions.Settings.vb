@@ -224,7 +224,7 @@ Partial Class frmOptions
 
         ' CPU's
 
-        Cores = pSmp.dwNumberOrfProcessors ' Cores = available number of of CPU's
+        Cores = pSmp.dwNumberOfProcessors ' Cores = available number of of CPU's
         ' Any value other than "undeF" replaces the detected processor count.
         If checkCommand("-maxthread") <> "undeF" Then Cores = Val(checkCommand("-maxthread")) ' command-line override
 

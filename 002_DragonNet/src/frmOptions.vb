@@ -1,8 +1,4 @@
 Imports System.Net.Sockets
-Imports DragonNet.Board
-Imports DragonNet.Gaming
-Imports DragonNet.Logging
-Imports DragonNet.Piece
 Imports System.Resources
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
@@ -26,9 +22,6 @@ Partial Friend Class frmOptions
 
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
-    ''' <summary>
-    ''' This field has no WithEvents, so no Handles clause can attach to its events.
-    ''' </summary>
     Public ToolTip1 As System.Windows.Forms.ToolTip
     Public WithEvents chkExportEngine As System.Windows.Forms.CheckBox
     Public WithEvents chkExportVar As System.Windows.Forms.CheckBox
@@ -89,8 +82,7 @@ Partial Friend Class frmOptions
     Private Const CB_GETDROPPEDWIDTH As Short = &H15F '351
     ''' <summary>
     ''' Sets that minimum width from wParam. A width smaller than the combo box keeps the list as
-    ''' wide as the box. All four values are below 32768, so these Short constants widen to the
-    ''' Integer wMsg of SendMessage without loss.
+    ''' wide as the box.
     ''' </summary>
     Private Const CB_SETDROPPEDWIDTH As Short = &H160 '352
 
@@ -115,10 +107,6 @@ Partial Friend Class frmOptions
     Private engineCode As String
     Public currentEngine As String
 
-    ''' <summary>
-    ''' These arrays are declared without bounds, so they are Nothing until assigned or ReDim'd, and
-    ''' indexing them before that throws.
-    ''' </summary>
     Public lblColor() As System.Windows.Forms.Label
     Private lblOpt() As Label
     Private chkOpt() As CheckBox

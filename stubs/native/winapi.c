@@ -55,7 +55,7 @@ typedef struct {
     uint32_t lpMinimumApplicationAddress;
     uint32_t lpMaximumApplicationAddress;
     uint32_t dwActiveProcessorMask;
-    uint32_t dwNumberOrfProcessors;
+    uint32_t dwNumberOfProcessors;
     uint32_t dwProcessorType;
     uint32_t dwAllocationGranularity;
     uint32_t dwReserved;           /* wProcessorLevel, wProcessorRevision */
@@ -105,7 +105,7 @@ EXPORT void GetSystemInfo(SYSTEM_INFO32 *si)
     si->lpMinimumApplicationAddress = 0x00010000u;
     si->lpMaximumApplicationAddress = 0x7FFEFFFFu;   /* 32-bit fields: the 2 GB view */
     si->dwActiveProcessorMask = n >= 32 ? 0xFFFFFFFFu : ((1u << n) - 1u);
-    si->dwNumberOrfProcessors = (uint32_t)n;
+    si->dwNumberOfProcessors = (uint32_t)n;
     si->dwAllocationGranularity = si->dwPageSize > 65536 ? si->dwPageSize : 65536;
 }
 
