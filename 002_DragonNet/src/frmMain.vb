@@ -9,49 +9,19 @@ Partial Public Class frmMain
 #Region "Form Elements"
 
 #Region "Form Data"
-    ''' <summary>
-    ''' Assigning a new instance to a WithEvents field unhooks every Handles method from the old
-    ''' object and hooks them to the new one. Setting it to Nothing leaves those handlers silent.
-    ''' The same applies to every WithEvents field below.
-    ''' </summary>
     Friend WithEvents formBase As clsFormBase
-    ''' <summary>
-    ''' Declared with no type, so this field is Object and every member access on it is late-bound.
-    ''' That only compiles with Option Strict Off, and misuse shows up at run time rather than at
-    ''' build time.
-    ''' </summary>
     Private w
 
     Friend WithEvents opt As DragonNet.ctlOptions
 
-    ''' <summary>
-    ''' At class level Dim makes this Private. It is still visible in every partial file of frmMain.
-    ''' </summary>
     Dim userDefinedTimeControl As String
-    ''' <summary>
-    ''' Starts as Nothing. It must be created before Start or Elapsed is used, or a
-    ''' NullReferenceException follows.
-    ''' </summary>
     Private animationSW As System.Diagnostics.Stopwatch
     Private animationDirection As Integer
-    ''' <summary>
-    ''' A Boolean field starts False until code sets it.
-    ''' </summary>
     Private loaded As Boolean
-    ''' <summary>
-    ''' This is Friend, not Private like its neighbours, so any code in this assembly can set it,
-    ''' not only this form.
-    ''' </summary>
     Friend noInterface As Boolean
     Private floatingAnalyses As Boolean
-    ''' <summary>
-    ''' Starts as Nothing until a form is assigned, so code reading it must check first.
-    ''' </summary>
     Private floatingAnalysesForm As System.Windows.Forms.Form
     Private panelLocationAnalyses As windowLocation
-    ''' <summary>
-    ''' Components the designer adds to this container are disposed when the container is disposed.
-    ''' </summary>
     Private components As System.ComponentModel.IContainer
     Friend WithEvents game As DragonNet.ctlGame
     Friend WithEvents splitDebug As System.Windows.Forms.SplitContainer
@@ -65,10 +35,6 @@ Partial Public Class frmMain
     Friend WithEvents mnuSaveImage As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSaveApplet As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSep9 As System.Windows.Forms.ToolStripSeparator
-    ''' <summary>
-    ''' Its underscore name differs from mnuRecent1 to mnuRecent4, so these five fields cannot all
-    ''' be reached through one name pattern.
-    ''' </summary>
     Friend WithEvents mnuRecent_0 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuSep43 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
@@ -121,11 +87,6 @@ Partial Public Class frmMain
     Friend WithEvents toolClear As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents toolOrder As System.Windows.Forms.ToolStripButton
-    ''' <summary>
-    ''' One of two SaveFileDialog fields, along with dialogSave. Each instance keeps its own
-    ''' FileName, Filter and InitialDirectory between shows, so one dialog's settings never carry
-    ''' over to the other.
-    ''' </summary>
     Friend WithEvents saveDialog As System.Windows.Forms.SaveFileDialog
     Friend WithEvents toolProfile As System.Windows.Forms.ToolStripComboBox
     Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
@@ -155,10 +116,6 @@ Partial Public Class frmMain
     Friend WithEvents CtlGraph1 As ctlGraph
 #End Region
 
-    ''' <summary>
-    ''' These fields sit outside the inner Form Data region but are still form elements. They belong
-    ''' to the same designer-managed set as the ones above.
-    ''' </summary>
     Friend WithEvents AnalyseToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents mnuShowAnalyse As ToolStripMenuItem
     Friend WithEvents mnuAnalyse As ToolStripMenuItem
@@ -186,11 +143,6 @@ Partial Public Class frmMain
     Friend WithEvents mnuUndoRegistration As ToolStripMenuItem
     Friend WithEvents mnuDatabases As ToolStripMenuItem
     Friend WithEvents mnuMoreFixed As ToolStripMenuItem
-    ''' <summary>
-    ''' The level items are declared in two separate blocks and out of numeric order. Declaration
-    ''' order has no effect on the menus, because items appear in the order they are added to their
-    ''' parent's DropDownItems.
-    ''' </summary>
     Friend WithEvents mnuLev8 As ToolStripMenuItem
     Friend WithEvents mnuLev10 As ToolStripMenuItem
     Friend WithEvents mnuLev12 As ToolStripMenuItem

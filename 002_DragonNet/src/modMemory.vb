@@ -33,14 +33,14 @@ Module modMemory
         Dim rtn As Double
         Dim m As MEMORYSTATUS : m.dwLength = Len(m)
         GlobalMemoryStatus(m) : rtn = m.dwTotalPhys
-        ' Any error in the extended query jumps to L0, keeping the older total.
-        On Error GoTo L0 : Dim m2 As MEMORYSTATUSEX
+        ' Any error in the extended query jumps to keepOlderTotal, keeping the older total.
+        On Error GoTo keepOlderTotal : Dim m2 As MEMORYSTATUSEX
         m2.dwLength = Len(m2) : GlobalMemoryStatusEx(m2)
         ' The low half is signed, so a negative value has its top bit set, and adding 2^32 reads
         ' it as unsigned.
         rtn = m2.ullTotalPhys.wordLow : If rtn < 0 Then rtn += 4294967296.0#
         ' Each high unit is 2^32 bytes: high 1, low 0 gives 4294967296.
         Return rtn + m2.ullTotalPhys.wordHigh * 4.0# * 1024 * 1024 * 1024
-L0:     Return rtn
+keepOlderTotal: Return rtn
     End Function
 End Module

@@ -220,48 +220,41 @@ Module ModTranslate
 		' TypeName gives the exact class name, so subclasses of these controls are not matched,
 		' though their children are still visited below.
 		If v = "Label" Then
-			Dim lblc As Label = frm
             With CType(frm, Label)
-                lblc.Text = tr(.Text)
+                .Text = tr(.Text)
             End With
 		End If
 		
 		If v = "CheckBox" Then
-			Dim cbx As CheckBox = frm
             With CType(frm, CheckBox)
-                cbx.Text = tr(.Text)
+                .Text = tr(.Text)
             End With
 		End If
 		If v = "RadioButton" Then
-			Dim rbx As RadioButton = frm
             With CType(frm, RadioButton)
-                rbx.Text = tr(.Text)
+                .Text = tr(.Text)
             End With
 		End If
 		If v = "GroupBox" Then
-			Dim gbx As GroupBox = frm
             With CType(frm, GroupBox)
-                gbx.Text = tr(.Text)
+                .Text = tr(.Text)
             End With
 		End If
 		If v = "LinkLabel" Then
-			Dim ll As LinkLabel = frm
             With CType(frm, LinkLabel)
-                ll.Text = tr(.Text)
+                .Text = tr(.Text)
             End With
 		End If
 		If v = "Button" Then
-			Dim btn As Button = frm
             With CType(frm, Button)
-                btn.Text = tr(.Text)
+                .Text = tr(.Text)
             End With
 		End If
 		' Forms are matched by a class name starting with "frm"; "&" is dropped because the title
 		' bar shows no access keys.
 		If Left(v, 3) = "frm" Then
-			Dim f As Control = frm
             With frm
-                f.Text = Replace(tr(.Text), "&", "")
+                .Text = Replace(tr(.Text), "&", "")
             End With
 		End If
 		If v = "MenuStrip" Then
@@ -285,9 +278,8 @@ Module ModTranslate
 			For Each itm In tls.Items
 				' Only buttons are translated; other tool strip items keep their text.
 				If TypeOf itm Is ToolStripButton Then
-					Dim tlb As ToolStripButton = itm
                     With CType(itm, ToolStripButton)
-                        tlb.Text = tr(.Text)
+                        .Text = tr(.Text)
                     End With
 			End If
 			Next
@@ -297,9 +289,8 @@ Module ModTranslate
             Dim itm As ToolStripStatusLabel
             ' Every status strip item must be a ToolStripStatusLabel, or the cast fails.
             For Each itm In DirectCast(frm, StatusStrip).Items
-                Dim tll As ToolStripStatusLabel = itm
                 With itm
-                    tll.Text = tr(.Text)
+                    .Text = tr(.Text)
                 End With
             Next
         End If

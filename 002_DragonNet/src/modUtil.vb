@@ -99,16 +99,12 @@ Module modUtil
     End Function
 
     Public Function isWindows64() As Boolean
-		Dim v As String
-		
-		v = "-64bit"
 		' -64bit is checked first and wins when both flags are given; without either flag the
 		' system is asked.
-		If checkCommand(v) <> "undeF" Then
+		If checkCommand("-64bit") <> "undeF" Then
 			isWindows64 = True
 		Else
-			v = "-32bit"
-			If checkCommand(v) <> "undeF" Then
+			If checkCommand("-32bit") <> "undeF" Then
 				isWindows64 = False
 			Else
 				' we are here in the designer
