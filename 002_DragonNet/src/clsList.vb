@@ -1,9 +1,9 @@
 ''' <summary>
-''' A list of text records indexed from 0, each record split into pieces by seperator ("~").
+''' A list of text records indexed from 0, each record split into pieces by separator ("~").
 ''' Writing past the end makes the list longer; reading past the end gives "".
 ''' </summary>
 Public Class clsList
-    Public seperator As String = "~"
+    Public separator As String = "~"
     Private items As New List(Of String)
 
     Public ReadOnly Property listCount As Integer
@@ -36,7 +36,7 @@ Public Class clsList
     ''' <summary>Piece p (from 1) of record index.</summary>
     Default Public ReadOnly Property Item(index As Integer, p As Integer) As String
         Get
-            Return Piece(Item(index), seperator, p)
+            Return Piece(Item(index), separator, p)
         End Get
     End Property
 End Class

@@ -21,13 +21,10 @@ Public Class clsParseGame
     Dim pdnRound As String = ""
     Dim pdnFen As String = ""
     Dim isPdn As Boolean
-    Dim c As Integer
     Dim pdnGame As String = ""
     Dim isHeader As Boolean
     Dim cnt As Integer
     Dim rl As String
-    Dim ll As Integer
-    Dim k As Integer
     Dim v As String
     Dim res As String
     Dim validL As Boolean
@@ -76,9 +73,6 @@ Public Class clsParseGame
         ' One call may carry several lines joined by line feeds, and each is handled separately.
         For ll As Integer = 1 To pieceLen(rLine, vbLf)
             rl = Piece(rLine, vbLf, ll, 0)
-            If Left(rl, 1) = "{" Then
-                rl = rl
-            End If
 
 
             ' Tabs become spaces so the space-based splitting of tags sees the same words.
@@ -87,9 +81,6 @@ Public Class clsParseGame
             ' Lines starting with "%" and empty lines are skipped and never change mode.
             If Left(rl, 1) <> "%" And rl <> "" Then
 
-                If Left(rl, 1) = "[" And mode = modeEnum.ingame Then
-
-                End If
                 isHeader = False
                 ' A tag line after move text ends the previous game. The game is built from the
                 ' current fields before they are reset, and the callback runs only after the game

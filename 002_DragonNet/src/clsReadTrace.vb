@@ -5,7 +5,7 @@ Public Class clsReadTrace
         ' never used.
         Dim linebuf(512) As String
         Dim line, command As String
-        Dim level, px As Integer, val1, val2 As Single
+        Dim level, prevLevel As Integer, score, prevScore As Single
         Dim badlines As Integer = 0
         Dim good As Boolean
         Dim t As Single
@@ -20,8 +20,7 @@ Public Class clsReadTrace
             reader = New IO.StreamReader(filename, True)
             While Not reader.EndOfStream
                 line = reader.ReadLine()
-                Dim idc = idx Mod 512
-                linebuf(idc) = line
+                linebuf(idx Mod 512) = line
 
                 command = vpiece(line, 1, 0)
                 If command = ">new" Then
@@ -30,38 +29,37 @@ Public Class clsReadTrace
 
                 If command = "<PV" Then
                     level = Val(vpiece(line, 2, 0))
-                    val1 = Val(vpiece(line, 3, 0))
+                    score = Val(vpiece(line, 3, 0))
 
                     ' A deeper PV scoring above t - 0.5 cancels the pending report.
-                    If level > 1 And val1 > t - 0.5 Then good = False
+                    If level > 1 And score > t - 0.5 Then good = False
                     ' An armed drop is written only when the next level-1 PV follows a line below
                     ' level 20.
-                    If level = 1 And px < 20 Then
+                    If level = 1 And prevLevel < 20 Then
                         If good Then
                             Dim from As Integer
                             PrintLine(handle, "")
                             PrintLine(handle, "")
                             PrintLine(handle, "round " & roundnr - 1)
-                            Console.WriteLine(px & " " & val2 & " " & line)
+                            Console.WriteLine(prevLevel & " " & prevScore & " " & line)
                             ' Dumps the buffer oldest first; from - 512 is each line's absolute
                             ' index, and slots not yet filled print empty.
                             For from = (idx + 1) To (idx + 512)
-                                Dim idq = from Mod 512
-                                PrintLine(handle, from - 512 & " " & linebuf(idq))
+                                PrintLine(handle, from - 512 & " " & linebuf(from Mod 512))
                             Next
                             badlines += 1
                         End If
                         good = False
-                        t = val2
+                        t = prevScore
                         ' Arms a report when the previous score was near zero and this level-1
                         ' score falls more than 0.5 below it, e.g. 0.1 then -0.7.
-                        If val2 > -0.2 And val2 < 0.2 And level = 1 And val1 < val2 - 0.5 Then
+                        If prevScore > -0.2 And prevScore < 0.2 And level = 1 And score < prevScore - 0.5 Then
                             good = True
                         End If
                     End If
 
-                    px = level
-                    val2 = val1
+                    prevLevel = level
+                    prevScore = score
                 End If
                 idx += 1
             End While

@@ -52,11 +52,11 @@ Public Class ctlGame
             Dim g As Graphics
             g = Graphics.FromImage(ctlGame.virtlab.bm)
             Dim stringBrush As New SolidBrush(Me.ForeColor)
-            Dim stringBrush2 As New SolidBrush(Me.BackColor)
-            g.FillRectangle(stringBrush2, Me.Left, Me.Top, Me.Width, Me.Height)
+            Dim backBrush As New SolidBrush(Me.BackColor)
+            g.FillRectangle(backBrush, Me.Left, Me.Top, Me.Width, Me.Height)
             g.DrawString(Me.Text, Me.Font, stringBrush, New Point(Me.Left, Me.Top))
             stringBrush.Dispose()
-            stringBrush2.Dispose()
+            backBrush.Dispose()
             g.Dispose()
         End Sub
     End Class
@@ -228,7 +228,7 @@ Public Class ctlGame
         Dim recomputeWidth As Boolean = True
         Dim pc As Boolean
         Dim g As Graphics = Graphics.FromImage(Me.bm)
-        Dim z As New SolidBrush(color)
+        Dim textBrush As New SolidBrush(color)
         Dim curx As Integer
         Dim cury As Integer
         'check if this label is in lblMove array
@@ -325,8 +325,8 @@ Public Class ctlGame
 
         ' Drawn in its plain colour. The selection highlight is painted later by selectLabel
         ' through Refresh.
-        g.DrawString(text, lblMove(n).Font, z, lblMove(n).Location)
-        z.Dispose()
+        g.DrawString(text, lblMove(n).Font, textBrush, lblMove(n).Location)
+        textBrush.Dispose()
         g.Dispose()
     End Function
     ''' <summary>
@@ -345,14 +345,14 @@ Public Class ctlGame
         Dim mn As Integer
         Dim i1 As Short
         Dim varIndex As Integer
-        Dim tmp2 As Integer
+        Dim columnLeft As Integer
 
-        Dim d() As String = Split(curGame.plGameTree(node), curGame.plGameTree.seperator)
+        Dim d() As String = Split(curGame.plGameTree(node), curGame.plGameTree.separator)
         fe.lastCodeID = &H27D9
         If d.GetUpperBound(0) < 15 Then Exit Sub 'broken tree
 
         c = Color.FromArgb(0, 128, 0)
-        If Val(d(7)) = 1 Then wrongmove = 1
+        If Val(d(7)) = 1 Then wrongmove = True
 
 
         fe.lastCodeID = &H27DA
@@ -406,22 +406,22 @@ Public Class ctlGame
                               node, startOnNewline, , "NOMOUSEMOVE")
                 startOnNewline = labelPositionEnum.normal
             End If
-            tmp2 = 0
+            columnLeft = 0
             ' In table mode the second move of a pair is aligned to a column at x = 130. With
             ' larger fonts it is 12 times the font size, for example 14 pt gives 168.
             If showAsTable() And mn Mod 2 = 0 Then
-                tmp2 = 130
+                columnLeft = 130
                 If frmOptions.cmbFontsize.SelectedIndex >= 1 Then
-                    tmp2 = 12 * lblFontLarge.Font.Size
+                    columnLeft = 12 * lblFontLarge.Font.Size
                 End If
             End If
             ' A second move that starts a line gets "..." in place of the missing first move.
             If startOnNewline <> labelPositionEnum.normal And mn Mod 2 = 0 Then
-                nLbl = addLbl(nLbl, "...", frmOptions.lblColor(3).BackColor, wrongmove And mainLine, node, startOnNewline, tmp2)
+                nLbl = addLbl(nLbl, "...", frmOptions.lblColor(3).BackColor, wrongmove And mainLine, node, startOnNewline, columnLeft)
                 startOnNewline = labelPositionEnum.normal
             End If
             nLbl = addLbl(nLbl, curGame.plGameTree(node, 2), frmOptions.lblColor(3).BackColor, wrongmove And mainLine,
-                          node, startOnNewline, tmp2)
+                          node, startOnNewline, columnLeft)
             startOnNewline = labelPositionEnum.normal
 
             ' The label just added for the current node is remembered, so it can be selected after
@@ -474,7 +474,7 @@ Public Class ctlGame
                 If Val(curGame.plGameTree(CInt(Val(temp)), 8)) = 1 Then
                     nextvar = CInt(temp)
                 Else
-                    varlist.addItem(temp & varlist.seperator & curGame.plGameTree(CInt(Val(temp)), 9))
+                    varlist.addItem(temp & varlist.separator & curGame.plGameTree(CInt(Val(temp)), 9))
                 End If
                 temp = curGame.plGameTree(CInt(Val(temp)), 5)
             Loop
@@ -500,7 +500,7 @@ Public Class ctlGame
             'Otherwise there is some black magic to solve
             For varIndex = 0 To varlist.listCount - 1
                 If varIndex > 0 Then nLbl = addLbl(nLbl, ModTranslate.tr("; variant %1", Chr(65 + varIndex), "", "", "", "", ""), c, False, -1, CInt(frmOptions.chkAnalyseNewline.CheckState = CheckState.Checked And treeLevel = 0))
-                recurseRenderNode(CInt(varlist(varIndex, 1)), False, True, True, 0, treeLevel + 1, showGraph)
+                recurseRenderNode(CInt(varlist(varIndex, 1)), False, True, True, labelPositionEnum.normal, treeLevel + 1, showGraph)
             Next varIndex
             nLbl = addLbl(nLbl, ")", frmOptions.lblColor(3).BackColor, False, -1)
 
@@ -577,12 +577,8 @@ Public Class ctlGame
     End Sub
 
     Public Sub renderGameTree1()
-        Dim i1 As Short
         Dim first As Boolean = True
 
-
-        Dim sw1 As New Stopwatch
-        sw1.Start()
 
         'temporary code until ctlGame.bmp is increased
         If bm.Width < picGame1.Width Or bm.Height < picGame1.Height Then
@@ -608,8 +604,6 @@ Public Class ctlGame
             lblFontLarge.Font = New Font(lblFontLarge.Font.FontFamily.Name, 16)
             lblFontLargeBold.Font = New Font(lblFontLargeBold.Font.FontFamily.Name, 16)
         End If
-
-        Static test As Boolean = False
 
         nLbl = 0
         If curGame.plGameTree.listCount <= 0 Then
@@ -676,11 +670,11 @@ Public Class ctlGame
             If temp <> "" Then
                 If Len(temp) > 40 Then 'split lines
                     Dim i As Integer, j As Integer
-                    Dim newline As Integer = 0
+                    Dim newline As labelPositionEnum = labelPositionEnum.normal
                     j = pieceLen(temp, " ")
                     For i = 1 To j
-                        newline = 0
-                        If i = 1 Then newline = 1
+                        newline = labelPositionEnum.normal
+                        If i = 1 Then newline = labelPositionEnum.newline
                         nLbl = addLbl(nLbl, Piece(temp, " ", i, 0), frmOptions.lblColor(4).BackColor, False, -1, newline)
                     Next i
                 Else
@@ -691,7 +685,7 @@ Public Class ctlGame
             currentLabel = -1
 
             ' The root is drawn with showmove False. Only its children produce move labels.
-            recurseRenderNode(0, True, True, False, CType(0, labelPositionEnum), 0, frmMain.mnuScoreGraf.Checked)
+            recurseRenderNode(0, True, True, False, labelPositionEnum.normal, 0, frmMain.mnuScoreGraf.Checked)
 
             cleanUp()
             ' The picture height fits the last label plus 6 pixels. renderGameTree compares this
@@ -716,8 +710,6 @@ Public Class ctlGame
         Dim temp() As String
         Dim c As Integer
 
-        Dim sw1 As New Stopwatch
-
         If frmOptions.cmbFontsize.SelectedIndex >= 0 Then
             lineHeight = lineHeights(frmOptions.cmbFontsize.SelectedIndex)
         End If
@@ -734,8 +726,7 @@ Public Class ctlGame
         curGame.currentGameTreeNode = CInt(temp(1))
         For c = 2 To UBound(temp)
             If temp(c) <> "" And temp(c) <> "xx" Then
-                Dim bb = Piece(temp(c), "~", 1, 0)
-                curGame.plGameTree(CInt(Val(bb))) = temp(c)
+                curGame.plGameTree(CInt(Val(Piece(temp(c), "~", 1, 0)))) = temp(c)
             End If
             If c = 2 Then curGame.firstPosition = Piece(temp(c), "~", 14, 0)
         Next c
@@ -772,17 +763,12 @@ Public Class ctlGame
         Dim tmpInfo As lblInfo = n.NodeInfo
         If Not frmInterface.connected Then Exit Sub
         Dim treenode As Integer = tmpInfo.treenode
-        Dim index As Integer = tmpInfo.index
         If treenode = treeNodeSpecial.pdnInfoValue Then
             mnuComment_Click(eventSender, eventArgs)
         End If
     End Sub
     Private Sub lblMove_MouseDown(eventSender As Object, eventArgs As MouseEventArgs)
         'the passed index is to count the moves as new labels can be created
-        Dim Button As Short = eventArgs.Button \ &H100000
-        Dim Shift As Short = Control.ModifierKeys \ &H10000
-        Dim X As Single = eventArgs.X
-        Dim Y As Single = eventArgs.Y
         Dim tmptreeNode As Integer
         Dim n As virtlab = eventSender
         Dim tmpInfo As lblInfo = n.NodeInfo
@@ -833,29 +819,28 @@ Public Class ctlGame
         lblMove(Index).NodeInfo.selected = True
         If lastLbl <= virtlab.lastVisible Then lblMove(Index).Refresh()
         If picGame1.Height > Panel1.Height Then
-            Dim i1 As Integer = Panel1.VerticalScroll.Value
-            Dim i2 As Integer = i1 + Panel1.Height
-            If lblMove(Index).Top + lblMove(Index).Height > i2 Or lblMove(Index).Top < i1 Then
+            Dim visibleTop As Integer = Panel1.VerticalScroll.Value
+            Dim visibleBottom As Integer = visibleTop + Panel1.Height
+            If lblMove(Index).Top + lblMove(Index).Height > visibleBottom Or lblMove(Index).Top < visibleTop Then
                 Panel1.VerticalScroll.Value = Math.Min(Math.Min(Math.Max(0, lblMove(Index).Top - 0.5 * Panel1.Height), picGame1.Height), Panel1.VerticalScroll.Maximum)
             End If
         End If
         picGame1.Refresh()
     End Sub
 
-    Public Function resqueFile() As String
-        Dim dir = getDataDir()
-        resqueFile = dir & "\" & ModTranslate.tr("lastGame.pdn", "", "", "", "", "", "")
+    Public Function rescueFile() As String
+        rescueFile = getDataDir() & "\" & ModTranslate.tr("lastGame.pdn", "", "", "", "", "", "")
     End Function
 
     Public Function saveRescue() As Boolean
-        Dim dataDir As String = resqueFile()
+        Dim fileName As String = rescueFile()
         saveRescue = True
-        saveRescue = saveGame(dataDir, True, False, True, False)
+        saveRescue = saveGame(fileName, True, False, True, False)
 
     End Function
 
     'this must be a string, because it is also used by frmAnalyseGame
-    Public Function getPDNString(ByVal fm As String, Optional ByRef saveMachineCommects As Boolean = True, Optional compatibilityMode As Boolean = False)
+    Public Function getPDNString(ByVal fm As String, Optional ByRef saveMachineComments As Boolean = True, Optional compatibilityMode As Boolean = False)
         pdnString = ""
         If fm = "HTML" Or fm = "PRINT" Then
             pdnString = pdnString & "<!-- exported by dragon draughts-->" & vbCrLf
@@ -863,7 +848,7 @@ Public Class ctlGame
         If curGame.pdnResult = "" Then curGame.pdnResult = "*"
 
 
-        Dim i1 As String, i As Integer
+        Dim fen As String
         If fm = "PRINT" Then
             addExport(ModTranslate.tr("White", "", "", "", "", "", "") & ": " & curGame.pdnWhite, fm, False, False, True)
             addExport(ModTranslate.tr("Black", "", "", "", "", "", "") & ": " & curGame.pdnBlack, fm, False, False, True)
@@ -889,28 +874,27 @@ Public Class ctlGame
                 addExport("[Round ""?""]", fm, False, False, True)
             End If
         End If
-        Dim i1friend As Short, j As Short, k As Short
+        Dim j As Short, k As Short
         'Export FEN
 
         If curGame.firstPosition <> "bbbbbbbbbbbbbbbbbbbbeeeeeeeeeewwwwwwwwwwwwwwwwwwww" Then
-            i1 = ""
-            If curGame.colorOfFirstMove = enGameColor.white Then i1 = "W"
-            If curGame.colorOfFirstMove = enGameColor.black Then i1 = "B"
+            fen = ""
+            If curGame.colorOfFirstMove = enGameColor.white Then fen = "W"
+            If curGame.colorOfFirstMove = enGameColor.black Then fen = "B"
 
             For j = 0 To 1
                 Dim o As Boolean = False
-                If j = 0 Then i1 = i1 & ":W"
-                If j = 1 Then i1 = i1 & ":B"
-                Dim o1 As Boolean = False
+                If j = 0 Then fen = fen & ":W"
+                If j = 1 Then fen = fen & ":B"
                 For k = 1 To 50
                     Dim ch As String = Mid(curGame.firstPosition, k, 1)
                     If (ch = "w" Or ch = "W") And j = 0 Or (ch = "b" Or ch = "B") And j = 1 Then
-                        If o Then i1 = i1 & ","
+                        If o Then fen = fen & ","
                         o = True
                         If ch = "W" Or ch = "B" Then
-                            i1 = i1 & "K"
+                            fen = fen & "K"
                         End If
-                        i1 = i1 & k
+                        fen = fen & k
 
                     End If
                 Next k
@@ -918,7 +902,7 @@ Public Class ctlGame
 
             Next j
 
-            addExport("[Fen """ & i1 & """]", fm, False, False, True)
+            addExport("[Fen """ & fen & """]", fm, False, False, True)
             If curGame.currentGameTreeNode = 0 And fm = "PRINT" Then
                 ' *DIAGRAM* is an internal marker. saveGame removes it and print replaces it with
                 ' the board image.
@@ -926,19 +910,19 @@ Public Class ctlGame
             End If
         End If
 
-        If saveMachineCommects Then
+        If saveMachineComments Then
         End If
 
 
         Dim sComment As String
-        sComment = visualComment(clsGame.comment2unicode(curGame.plGameTree(0, 11)), 0, saveMachineCommects)
+        sComment = visualComment(clsGame.comment2unicode(curGame.plGameTree(0, 11)), 0, saveMachineComments)
         If sComment <> "" Then
             addExport(sComment, fm, True, False, False)
         End If
 
 
         'if there is no game to save, then omit the recursion
-        If curGame.plGameTree.listCount > 0 Then recurseExportNode(0, True, True, False, fm, 0, saveMachineCommects)
+        If curGame.plGameTree.listCount > 0 Then recurseExportNode(0, True, True, False, fm, 0, saveMachineComments)
 
 
         ' Compatibility mode ends the game text with the actual result instead of "*".
@@ -963,7 +947,7 @@ Public Class ctlGame
     ''' caller receives the chosen name. A name ending in .html or .htm is exported as HTML, and
     ''' anything else as PDN. Returns False on cancel or on an open or write error.
     ''' </summary>
-    Public Function saveGame(ByRef filename As String, Optional ByRef saveMachineCommects As Boolean = True, Optional ByRef append As Boolean = False, Optional ByVal exportUnicode As Boolean = True, Optional compatibilityMode As Boolean = False) As Boolean
+    Public Function saveGame(ByRef filename As String, Optional ByRef saveMachineComments As Boolean = True, Optional ByRef append As Boolean = False, Optional ByVal exportUnicode As Boolean = True, Optional compatibilityMode As Boolean = False) As Boolean
         If curGame.firstPosition = "" Then Return False
         Dim fm As String = "PDN"
         If filename = "" Then
@@ -982,7 +966,7 @@ Public Class ctlGame
             fm = "HTML"
         End If
 
-        pdnString = getPDNString(fm, saveMachineCommects, compatibilityMode)
+        pdnString = getPDNString(fm, saveMachineComments, compatibilityMode)
 
         'Remove the internal diagram marker
         pdnString = Replace(pdnString, "*DIAGRAM*", "")
@@ -1076,45 +1060,44 @@ Public Class ctlGame
     ''' Export counterpart of recurseRenderNode. It reads the same fields from plGameTree columns:
     ''' 12 ply, 8 main line, 6 first child, 5 sibling, 11 comment, 13 clock, 14 position.
     ''' </summary>
-    Private Sub recurseExportNode(ByRef node As Integer, ByRef mainLine As Boolean, ByRef recurse As Boolean, ByRef showmove As Boolean, ByRef format_Renamed As String, ByRef treeLevel As Integer, ByRef saveMachineCommects As Boolean)
+    Private Sub recurseExportNode(ByRef node As Integer, ByRef mainLine As Boolean, ByRef recurse As Boolean, ByRef showmove As Boolean, ByRef fm As String, ByRef treeLevel As Integer, ByRef saveMachineComments As Boolean)
         Dim wrongmove As Boolean
         Dim varlist As New clsList
         Dim firstvar As Integer
         Dim temp As String
-        Dim bnr As Integer
+        Dim nextvar As Integer
         Dim f As String
-        Dim left_Renamed As Integer
-        Dim midPos As Short
-        Dim arraybundel As Short
+        Dim varIndex As Integer
+        Dim tagStart As Short
+        Dim tagEnd As Short
         Dim exportShahahFlag As Boolean
-        Dim tmp As String = "-shahcom"
-        exportShahahFlag = (checkCommand(tmp) <> "undeF")
+        exportShahahFlag = (checkCommand("-shahcom") <> "undeF")
 
 
-        If Val(curGame.plGameTree(node, 8)) = 1 Then wrongmove = 1
-        Dim CALC_MOVE_NUMBER As Integer
+        If Val(curGame.plGameTree(node, 8)) = 1 Then wrongmove = True
+        Dim mn As Integer
         Dim moveposition As String
         If showmove Then
-            CALC_MOVE_NUMBER = CInt(Val((curGame.plGameTree(node, 12))) + (curGame.colorOfFirstMove))
+            mn = CInt(Val((curGame.plGameTree(node, 12))) + (curGame.colorOfFirstMove))
             ' In PRINT each move pair opens a floating half-width div, so the moves come out in
             ' two columns.
-            If format_Renamed = "PRINT" And CALC_MOVE_NUMBER Mod 2 = 1 Then
+            If fm = "PRINT" And mn Mod 2 = 1 Then
                 'export is a n column format.
                 exportClosingDiv = "<div style='clear: both;'>"
                 pdnString += exportClosingDiv
                 pdnString += "<div style='float: left; width:50%; clear:both;'>"
-            ElseIf format_Renamed = "HTML" Then
+            ElseIf fm = "HTML" Then
                 pdnString += "<div style=''>"
             Else
                 'strange.
             End If
             ' On the main line this breaks before moves 5, 9, 13 and so on (mn 9, 17, 25).
-            If CALC_MOVE_NUMBER Mod 8 = 1 And CALC_MOVE_NUMBER > 1 And treeLevel = 0 Then pdnString = pdnString & vbCrLf
-            If CALC_MOVE_NUMBER Mod 2 = 1 Then
-                addExport((CALC_MOVE_NUMBER + 1) / 2 & ".", format_Renamed, False, True)
+            If mn Mod 8 = 1 And mn > 1 And treeLevel = 0 Then pdnString = pdnString & vbCrLf
+            If mn Mod 2 = 1 Then
+                addExport((mn + 1) / 2 & ".", fm, False, True)
             End If
             f = curGame.plGameTree(node, 2)
-            If exportShahahFlag And format_Renamed = "HTML" Then
+            If exportShahahFlag And fm = "HTML" Then
                 'translate move into Shashi-Code
                 moveposition = curGame.plGameTree(node, 14)
                 ' Piece letters are mapped for the diagram link: b to x, w to o, e to -, with
@@ -1126,30 +1109,30 @@ Public Class ctlGame
                 moveposition = Replace(moveposition, "e", "-")
 
                 f = "<a href=http://www.fmjd.org/dias2/diafun.php?design=shashki&position=" & moveposition & " target=board>" & curGame.plGameTree(node, 2) & "</a>"
-                addExport(f, format_Renamed, False, False, False)
+                addExport(f, fm, False, False, False)
             Else
-                addExport(f, format_Renamed, False, False, False)
+                addExport(f, fm, False, False, False)
             End If
-            If exportShahahFlag And format_Renamed = "HTML" Then pdnString += "</a>"
+            If exportShahahFlag And fm = "HTML" Then pdnString += "</a>"
             f = ""
             If curGame.plGameTree(node, 11) <> "" Then
                 f = clsGame.comment2unicode(curGame.plGameTree(node, 11))
-                If Not saveMachineCommects Then
+                If Not saveMachineComments Then
                     'remove pixel information from comment
                     Do While InStr(f, "[%") > 0
-                        midPos = InStr(f, "[%")
-                        arraybundel = InStr(midPos, f, "]")
-                        If arraybundel = 0 Then
-                            f = Strings.Left(f, midPos - 1)
+                        tagStart = InStr(f, "[%")
+                        tagEnd = InStr(tagStart, f, "]")
+                        If tagEnd = 0 Then
+                            f = Strings.Left(f, tagStart - 1)
                             Exit Do
                         End If
-                        f = Strings.Left(f, midPos - 1) & Mid(f, arraybundel + 1)
+                        f = Strings.Left(f, tagStart - 1) & Mid(f, tagEnd + 1)
                     Loop
                 End If
             End If
 
             'Patch for machine-generated analyses with clk information:
-            If Val(curGame.plGameTree(node, 13)) >= 0 And frmOptions.chkExportEngine.CheckState = CheckState.Checked And format_Renamed = "PDN" Then
+            If Val(curGame.plGameTree(node, 13)) >= 0 And frmOptions.chkExportEngine.CheckState = CheckState.Checked And fm = "PDN" Then
                 ' A clock tag is added only if the comment has none already.
                 If InStr(f, "[%clk ") <= 0 Then
                     f = "[%clk " & asClock(curGame.plGameTree(node, 13)) & "]" & f
@@ -1157,7 +1140,7 @@ Public Class ctlGame
 
             End If
 
-            If exportShahahFlag And format_Renamed = "PDN" And frmOptions.chkExportEngine.CheckState = CheckState.Checked Then
+            If exportShahahFlag And fm = "PDN" And frmOptions.chkExportEngine.CheckState = CheckState.Checked Then
                 moveposition = curGame.plGameTree(node, 14)
                 moveposition = Replace(moveposition, "B", "X")
                 moveposition = Replace(moveposition, "b", "x")
@@ -1167,22 +1150,22 @@ Public Class ctlGame
                 f = "[%diapos " & moveposition & "]" & f
             End If
             If f <> "" Then
-                addExport(f, format_Renamed, True, False, False)
+                addExport(f, fm, True, False, False)
             End If
 
-            If format_Renamed = "PRINT" Then
+            If fm = "PRINT" Then
                 pdnString += "</div>" 'next column
             End If
 
-            If node = curGame.currentGameTreeNode And format_Renamed = "PRINT" Then
-                If CALC_MOVE_NUMBER Mod 2 = 0 Then
+            If node = curGame.currentGameTreeNode And fm = "PRINT" Then
+                If mn Mod 2 = 0 Then
                     pdnString += "</div>*DIAGRAM*"
                 Else
                     pdnString += "</div>*DIAGRAM*" & exportClosingDiv
                 End If
 
             Else
-                If (CALC_MOVE_NUMBER + 1) Mod 2 = 1 And (format_Renamed = "HTML" Or format_Renamed = "PRINT") Then
+                If (mn + 1) Mod 2 = 1 And (fm = "HTML" Or fm = "PRINT") Then
                     pdnString += "</div>" & vbCrLf
                 End If
             End If
@@ -1194,7 +1177,7 @@ Public Class ctlGame
         firstvar = Val(curGame.plGameTree(node, 6))
         If firstvar = -1 Then Exit Sub
 
-        bnr = -1
+        nextvar = -1
         If firstvar >= 0 Then
             temp = CStr(firstvar)
             Do While (Val(temp) >= 0)
@@ -1204,9 +1187,9 @@ Public Class ctlGame
                     Exit Sub
                 End If
                 If Val(curGame.plGameTree(CInt(Val(temp)), 8)) = 1 Then
-                    bnr = CInt(temp)
+                    nextvar = CInt(temp)
                 Else
-                    varlist.addItem(temp & varlist.seperator & curGame.plGameTree(CInt(Val(temp)), 9))
+                    varlist.addItem(temp & varlist.separator & curGame.plGameTree(CInt(Val(temp)), 9))
                 End If
                 temp = curGame.plGameTree(CInt(Val(temp)), 5)
             Loop
@@ -1215,31 +1198,31 @@ Public Class ctlGame
         'first: print all subvariations, if any
 
         If varlist.listCount > 0 Then
-            If bnr >= 0 Then recurseExportNode(bnr, wrongmove And mainLine, False, True, format_Renamed, treeLevel, saveMachineCommects)
+            If nextvar >= 0 Then recurseExportNode(nextvar, wrongmove And mainLine, False, True, fm, treeLevel, saveMachineComments)
 
 
             ' Variants are exported only with this option. Otherwise only the main line is
             ' written.
             If frmOptions.chkExportVar.CheckState = CheckState.Checked Then
 
-                addExport("(", format_Renamed, False, False, False)
+                addExport("(", fm, False, False, False)
 
                 'label creation must not(!!!) depend on current value of connected conditions
                 'Otherwise there is some black magic to solve
 
-                For left_Renamed = 0 To varlist.listCount - 1
-                    If left_Renamed > 0 Then
+                For varIndex = 0 To varlist.listCount - 1
+                    If varIndex > 0 Then
                         temp = ") ("
-                        addExport(ModTranslate.tr(temp, Chr(65 + left_Renamed), "", "", "", "", ""), format_Renamed, False, False, False)
+                        addExport(ModTranslate.tr(temp, Chr(65 + varIndex), "", "", "", "", ""), fm, False, False, False)
                     End If
 
-                    recurseExportNode(CInt(varlist(left_Renamed, 1)), False, True, True, format_Renamed, treeLevel + 1, saveMachineCommects)
-                Next left_Renamed
-                addExport(")", format_Renamed, False, False, False)
+                    recurseExportNode(CInt(varlist(varIndex, 1)), False, True, True, fm, treeLevel + 1, saveMachineComments)
+                Next varIndex
+                addExport(")", fm, False, False, False)
             End If
-            If bnr >= 0 Then recurseExportNode(bnr, wrongmove And mainLine, True, False, format_Renamed, treeLevel, saveMachineCommects)
+            If nextvar >= 0 Then recurseExportNode(nextvar, wrongmove And mainLine, True, False, fm, treeLevel, saveMachineComments)
         Else
-            recurseExportNode(bnr, wrongmove And mainLine, True, True, format_Renamed, treeLevel, saveMachineCommects)
+            recurseExportNode(nextvar, wrongmove And mainLine, True, True, fm, treeLevel, saveMachineComments)
         End If
 
     End Sub
@@ -1374,7 +1357,7 @@ Public Class ctlGame
         Try
             My.Computer.FileSystem.WriteAllText(tmphtm, t, False)
             ' ShellExecute returns a value of 32 or less on failure.
-            If CType(frmMain.ShellExecute(0, "Print", tmphtm, "", IO.Directory.GetDirectoryRoot(tmphtm), 2), IntPtr).ToInt32() <= 32 Then
+            If frmMain.ShellExecute(IntPtr.Zero, "Print", tmphtm, "", IO.Directory.GetDirectoryRoot(tmphtm), 2).ToInt32() <= 32 Then
                 If MsgBox(ModTranslate.tr("Printing failed. Open file in browser?", "", "", "", "", "", ""), MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                     Process.Start(tmphtm)
                 End If

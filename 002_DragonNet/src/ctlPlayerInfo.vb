@@ -22,16 +22,16 @@ Public Class ctlPlayerInfo
     ''' </summary>
     Private Sub paintPlayerName(bottomPlayer As Boolean, e As System.Windows.Forms.PaintEventArgs)
         Dim g As Graphics = e.Graphics
-        Dim color As modMain.enGameColor = 0
+        Dim color As modMain.enGameColor = enGameColor.white
         Dim name As String
-        Dim fClock As New Font(Font.FontFamily, 10)
-        Dim fPlayer As New Font(Font.FontFamily, 14)
+        Dim fName As New Font(Font.FontFamily, 10)
+        Dim fClock As New Font(Font.FontFamily, 14)
         Dim pic As PictureBox
         Dim brush As Brush
 
-        If bottomPlayer = False Then color = 1
+        If bottomPlayer = False Then color = enGameColor.black
 
-        If color = 0 Then
+        If color = enGameColor.white Then
             name = curGame.pdnWhite
             pic = picName0
         Else
@@ -47,26 +47,26 @@ Public Class ctlPlayerInfo
             brush = Brushes.White
         End If
 
-        Dim playerNameSize As SizeF = g.MeasureString(name, fClock)
+        Dim playerNameSize As SizeF = g.MeasureString(name, fName)
 
         If playerNameSize.Width >= pic.Width Then
-            fClock.Dispose()
-            fClock = New Font(Font.FontFamily, 8)
-            playerNameSize = g.MeasureString(name, fClock)
+            fName.Dispose()
+            fName = New Font(Font.FontFamily, 8)
+            playerNameSize = g.MeasureString(name, fName)
         End If
 
         ' A name that is still too wide is cut to 16 characters plus "...", then measured again so
         ' the centring uses the shortened width.
         If playerNameSize.Width >= pic.Width Then name = Strings.Left(name, 16) & "..."
 
-        playerNameSize = g.MeasureString(name, fClock)
+        playerNameSize = g.MeasureString(name, fName)
 
-        g.DrawString(name, fClock, brush, New Point((pic.Width - playerNameSize.Width) / 2, 7))
+        g.DrawString(name, fName, brush, New Point((pic.Width - playerNameSize.Width) / 2, 7))
 
-        Dim nsize As SizeF = g.MeasureString(curPos.getClockAsFormattedString(color), fPlayer)
-        g.DrawString(curPos.getClockAsFormattedString(color), fPlayer, brush, New Point((pic.Width - nsize.Width) / 2, playerNameSize.Height + 8))
+        Dim nsize As SizeF = g.MeasureString(curPos.getClockAsFormattedString(color), fClock)
+        g.DrawString(curPos.getClockAsFormattedString(color), fClock, brush, New Point((pic.Width - nsize.Width) / 2, playerNameSize.Height + 8))
+        fName.Dispose()
         fClock.Dispose()
-        fPlayer.Dispose()
     End Sub
     Public Sub forceUpdate()
         picName0.Invalidate()

@@ -83,7 +83,7 @@ Public Class frmGraph
     Private Sub frmGraph_Resize(sender As Object, e As EventArgs) Handles Me.Resize
         Invalidate()
     End Sub
-    Public Sub setPointRadius(p1 As Integer)
-        pointRadius = p1
+    Public Sub setPointRadius(radius As Integer)
+        pointRadius = radius
     End Sub
 End Class

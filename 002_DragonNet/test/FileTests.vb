@@ -158,7 +158,7 @@ Public Class FileTests
     <Fact>
     Public Sub ExitKeepsTheGameInTheRescueFile()
         oneMove()
-        Dim rescue As String = ui(Function() mainForm.game.resqueFile())
+        Dim rescue As String = ui(Function() mainForm.game.rescueFile())
         IO.File.Delete(rescue)
         Dim keepOpen As Windows.Forms.FormClosingEventHandler = Sub(s, e) e.Cancel = True
         ui(Sub()
