@@ -44,18 +44,14 @@ Friend Class frmAnalyseGame
     End Sub
 
     Private Sub cmdIn_Click(eventSender As Object, eventArgs As EventArgs) Handles cmdIn.Click
-        Dim fn As System.Windows.Forms.OpenFileDialog = frmMain.dialogOpen
-        Dim ftxt = "Draughts game"
-        With fn
-            .Filter = tr(ftxt, "", "", "", "", "", "") + " (*.pdn,*.txt)|*.pdn;*.txt"
+        With frmMain.dialogOpen
+            .Filter = tr("Draughts game", "", "", "", "", "", "") + " (*.pdn,*.txt)|*.pdn;*.txt"
             If frmMain.dialogOpen.ShowDialog() = DialogResult.OK Then Me.lblInFile.Text = frmMain.dialogOpen.FileName
         End With
     End Sub
     Private Sub cmdOut_Click(eventSender As Object, eventArgs As EventArgs) Handles cmdOut.Click
-        Dim fn As System.Windows.Forms.SaveFileDialog = frmMain.dialogSave
-        Dim ftxt = "Draughts game"
-        With fn
-            .Filter = tr(ftxt, "", "", "", "", "", "") + " (*.pdn,*.txt)|*.pdn;*.txt"
+        With frmMain.dialogSave
+            .Filter = tr("Draughts game", "", "", "", "", "", "") + " (*.pdn,*.txt)|*.pdn;*.txt"
             frmMain.dialogSave.OverwritePrompt = True
             If frmMain.dialogSave.ShowDialog() = DialogResult.OK Then Me.lblOutfile.Text = frmMain.dialogSave.FileName
         End With

@@ -23,12 +23,12 @@ Partial Public Class frmErrorSituation
     ''' example, a checked box two levels down gives "        chkName=True".
     ''' </summary>
     Private Function formAsString(c As Control, level As Integer)
-        Dim result As Object = ""
+        Dim result As String = ""
 
-        If TypeName(c) = "CheckBox" Then result &= Space(4 * level) & DirectCast(c, CheckBox).Name & "=" & DirectCast(c, CheckBox).Checked & vbCrLf
-        If TypeName(c) = "ComboBox" Then result &= Space(4 * level) & DirectCast(c, ComboBox).Name & "=" & DirectCast(c, ComboBox).Text & vbCrLf
-        If TypeName(c) = "TextBox" Then result &= Space(4 * level) & DirectCast(c, TextBox).Name & "=" & DirectCast(c, TextBox).Text & vbCrLf
-        If TypeName(c) = "Label" Then result &= Space(4 * level) & DirectCast(c, Label).Name & "=" & DirectCast(c, Label).Text & vbCrLf
+        If TypeName(c) = "CheckBox" Then result &= Space(4 * level) & c.Name & "=" & DirectCast(c, CheckBox).Checked & vbCrLf
+        If TypeName(c) = "ComboBox" Then result &= Space(4 * level) & c.Name & "=" & c.Text & vbCrLf
+        If TypeName(c) = "TextBox" Then result &= Space(4 * level) & c.Name & "=" & c.Text & vbCrLf
+        If TypeName(c) = "Label" Then result &= Space(4 * level) & c.Name & "=" & c.Text & vbCrLf
 
         If c.HasChildren Then
             For Each c2 As Control In c.Controls

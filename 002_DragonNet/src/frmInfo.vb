@@ -8,7 +8,7 @@ Imports VB = Microsoft.VisualBasic
 Friend Class frmInfo
 	Inherits System.Windows.Forms.Form
 	
-	'Form_mouseIsDown Variables
+	'Form_MouseDown Variables
 	Private mouseIsDown As Boolean
 	''' <summary>
 	''' Pointer position where the drag started. It is reused on every move so the grab point stays
@@ -51,7 +51,7 @@ Friend Class frmInfo
 	End Sub
 
 
-	Private Sub Form_mouseIsDown(ByRef Button As Short, ByRef Shift As Short, ByRef X As Single, ByRef Y As Single)
+	Private Sub Form_MouseDown(ByRef Button As Short, ByRef Shift As Short, ByRef X As Single, ByRef Y As Single)
 		mouseIsDown = True
 		msx = X
 		msy = Y
@@ -88,7 +88,7 @@ Friend Class frmInfo
 		mouseIsDown = False
 	End Sub
 	
-	Private Sub Label1_mouseIsDown(ByRef Button As Short, ByRef Shift As Short, ByRef X As Single, ByRef Y As Single)
+	Private Sub Label1_MouseDown(ByRef Button As Short, ByRef Shift As Short, ByRef X As Single, ByRef Y As Single)
 		mouseIsDown = True
 		msx = X
 		msy = Y
@@ -118,15 +118,15 @@ Friend Class frmInfo
 	End Sub
 
 	Private Sub linkWebsite_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles linkWebsite.LinkClicked
-		Dim message As String
+		Dim url As String
 		' English users get the main page, and every other language gets the index-du page.
 		If language = enLanguage.english Then
-			message = "http://draughts-home.example/draughts"
+			url = "http://draughts-home.example/draughts"
 		Else
-			message = "http://draughts-home.example/draughts/index-du.html"
+			url = "http://draughts-home.example/draughts/index-du.html"
 		End If
 		Try
-			frmMain.ShellExecute(IntPtr.Zero, "open", message, "", "", 1)
+			frmMain.ShellExecute(IntPtr.Zero, "open", url, "", "", 1)
 		Catch ex As Exception
 			' A failure to open the browser is shown in a message box instead of being thrown, so
 			' the window stays open.
