@@ -211,55 +211,55 @@ Module ModTranslate
     End Sub
 	
 	'translates all label on a form
-	Public Sub translateControl(ByRef frm As Control)
+	Public Sub translateControl(ByRef ctl As Control)
 		Dim childControl As Control
 		Dim v As String
-		v = TypeName(frm)
+		v = TypeName(ctl)
 		
 		
 		' TypeName gives the exact class name, so subclasses of these controls are not matched,
 		' though their children are still visited below.
 		If v = "Label" Then
-            With CType(frm, Label)
+            With CType(ctl, Label)
                 .Text = tr(.Text)
             End With
 		End If
 		
 		If v = "CheckBox" Then
-            With CType(frm, CheckBox)
+            With CType(ctl, CheckBox)
                 .Text = tr(.Text)
             End With
 		End If
 		If v = "RadioButton" Then
-            With CType(frm, RadioButton)
+            With CType(ctl, RadioButton)
                 .Text = tr(.Text)
             End With
 		End If
 		If v = "GroupBox" Then
-            With CType(frm, GroupBox)
+            With CType(ctl, GroupBox)
                 .Text = tr(.Text)
             End With
 		End If
 		If v = "LinkLabel" Then
-            With CType(frm, LinkLabel)
+            With CType(ctl, LinkLabel)
                 .Text = tr(.Text)
             End With
 		End If
 		If v = "Button" Then
-            With CType(frm, Button)
+            With CType(ctl, Button)
                 .Text = tr(.Text)
             End With
 		End If
 		' Forms are matched by a class name starting with "frm"; "&" is dropped because the title
 		' bar shows no access keys.
 		If Left(v, 3) = "frm" Then
-            With frm
+            With ctl
                 .Text = Replace(tr(.Text), "&", "")
             End With
 		End If
 		If v = "MenuStrip" Then
 			Dim m As MenuStrip
-			m = frm
+			m = ctl
 			Dim itm As ToolStripMenuItem
 			' Every top-level menu item must be a ToolStripMenuItem, or the cast to the loop
 			' variable fails.
@@ -273,7 +273,7 @@ Module ModTranslate
 			Next
 		End If
 		If v = "ToolStrip" Then
-			Dim tls As ToolStrip = frm
+			Dim tls As ToolStrip = ctl
 			Dim itm As Object
 			For Each itm In tls.Items
 				' Only buttons are translated; other tool strip items keep their text.
@@ -288,7 +288,7 @@ Module ModTranslate
         If v = "StatusStrip" Then
             Dim itm As ToolStripStatusLabel
             ' Every status strip item must be a ToolStripStatusLabel, or the cast fails.
-            For Each itm In DirectCast(frm, StatusStrip).Items
+            For Each itm In DirectCast(ctl, StatusStrip).Items
                 With itm
                     .Text = tr(.Text)
                 End With
@@ -296,8 +296,8 @@ Module ModTranslate
         End If
 
         ' Recursing into every child lets one call on a form translate all nested controls.
-        If frm.Controls.Count > 0 Then
-			For Each childControl In frm.Controls
+        If ctl.Controls.Count > 0 Then
+			For Each childControl In ctl.Controls
 				translateControl(childControl)
 			Next childControl
 		End If
